@@ -338,13 +338,13 @@ Option Strict On
     Private _PlastifiantDensite As Double = 1.17
     Private _AdjType As Integer = 0
 
-    ''' <summary>
-    ''' This property is read-only, so the flag can only change from inside the class.
-    ''' </summary>
-    Public ReadOnly Property Plastifiant As Boolean
+    Public Property Plastifiant As Boolean
         Get
             Return Me._Plastifiant
         End Get
+        Set(ByVal value As Boolean)
+            Me._Plastifiant = value
+        End Set
     End Property
 
     Public Property PlastifiantReduc As Double
@@ -638,10 +638,13 @@ Option Strict On
     ''' Indique si la valeur de Kg est rentrée en direct, vrai si le calcul est réalisé par la valeur du compressive strength du ciment, 
     '''Faux si elle est indirectement saisie et calculée par la valeur de la classe de ciment.
     ''' </summary>
-    Public ReadOnly Property Kg_Direct As Boolean
+    Public Property Kg_Direct As Boolean
         Get
             Return Me._Kg_Direct
         End Get
+        Set(ByVal value As Boolean)
+            Me._Kg_Direct = value
+        End Set
     End Property
 
     ''' <summary>
