@@ -122,6 +122,28 @@ Partial Class frmSable
 
 
 #Region "Sauvegarde / chargement de la granulo"
+    ''' <summary>
+    ''' Montre le dialogue d'enregistrement ou d'ouverture, dans le dossier des données s'il est
+    ''' défini, sinon dans Mes documents, et rend le fichier choisi ; "" si le dialogue est annulé.
+    ''' </summary>
+    Private Function Nom_Fichier(Dialogue As FileDialog, Titre As String, Genre As String, Extension As String) As String
+        With Dialogue
+            If Not General.Aff.msgData = String.Empty Then
+                .InitialDirectory = General.Aff.msgData
+            Else
+                .InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
+            End If
+            .Title = Titre
+            .FileName = ""
+            .DefaultExt = Extension
+            .Filter = Genre & " (*." & Extension & ")|*." & Extension & "|Tous les fichiers (*.*)|*.*"
+            .FilterIndex = 1
+            .RestoreDirectory = True
+            If .ShowDialog() <> DialogResult.OK Then Return ""
+            Return .FileName
+        End With
+    End Function
+
     Private Sub BtnGranuloSauvegarde_Click(sender As System.Object, e As System.EventArgs) Handles BtnGranuloSauvegarde.Click, BtnGranuloSauvegarde2.Click
         Dim i As Integer = If(sender Is BtnGranuloSauvegarde2, 1, 0)
         ' La sauvegarde n'a lieu que si la granulo de l'onglet est lisible.
@@ -129,28 +151,9 @@ Partial Class frmSable
         LectureGranulo(i, enr)
         If enr = False Then Exit Sub
 
-        Dim sv_Fl As New SaveFileDialog
         Try
-            With sv_Fl
-                If Not General.Aff.msgData = String.Empty Then
-                    .InitialDirectory = General.Aff.msgData
-                Else
-                    .InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-                End If
-                .Title = "Enregistrer la sauvegarde du Sable sous ..."
-                ' Un dialogue annulé laisse FileName vide : rien n'est écrit.
-                .FileName = ""
-                .CheckPathExists = True
-                .DefaultExt = "granulo"
-                .DereferenceLinks = True
-                .Filter = "Fichiers textes (*.granulo)|*.granulo|Tous les fichiers (*.*)|*.*"
-                .FilterIndex = 1
-                .RestoreDirectory = True
-                .ShowDialog()
-                If Not .FileName = "" Then
-                    Ecriture_Fichier_Sable(i, .FileName, enr)
-                End If
-            End With
+            Dim Nom As String = Nom_Fichier(New SaveFileDialog, "Enregistrer la sauvegarde du Sable sous ...", "Fichiers textes", "granulo")
+            If Not Nom = "" Then Ecriture_Fichier_Sable(i, Nom, enr)
         Catch ex As Exception
             MessageBox.Show("Aucune données sauvegardées", "Fichier de sauvegarde", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         End Try
@@ -159,24 +162,10 @@ Partial Class frmSable
     Private Sub BtnCharger_Click(sender As System.Object, e As System.EventArgs) Handles BtnCharger.Click, BtnCharger2.Click
         Dim i As Integer = If(sender Is BtnCharger2, 1, 0)
         Dim enr As Boolean = True
-        Dim op_Fl As New OpenFileDialog
+        Dim Nom As String = Nom_Fichier(New OpenFileDialog, "Charger la granulométrie d'un sable ...", "Fichiers textes", "granulo")
 
-        With op_Fl
-            If Not General.Aff.msgData = String.Empty Then
-                .InitialDirectory = General.Aff.msgData
-            Else
-                .InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-            End If
-            .Title = "Charger la granulométrie d'un sable ..."
-            .FileName = ""
-            .CheckFileExists = True
-            .DefaultExt = "granulo"
-            .Filter = "Fichiers textes (*.granulo)|*.granulo|Tous les fichiers (*.*)|*.*"
-            .FilterIndex = 1
-            .RestoreDirectory = True
-            If .ShowDialog() <> DialogResult.OK OrElse .FileName = "" Then Exit Sub
-            Lecture_Fichier_Sable(i, .FileName, enr)
-        End With
+        If Nom = "" Then Exit Sub
+        Lecture_Fichier_Sable(i, Nom, enr)
         If Not enr Then Exit Sub
         ' Les tamis lus sont montrés aussi dans l'onglet 0, que Lecture_Tamis relira.
         Affichage_Tamis(i)

@@ -143,28 +143,9 @@ Partial Class frmSable
         If Not TestLecture Then Exit Sub
         Transfert_refus_tamisat(iNum)
 
-        Dim Dialog As SaveFileDialog = New SaveFileDialog
         Try
-            With Dialog
-                If General.Aff.msgData <> String.Empty Then
-                    .InitialDirectory = General.Aff.msgData
-                Else
-                    .InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-                End If
-                .Title = "Enregistrer la sauvegarde des caractéristiques du sable sous ..."
-                ' Un dialogue annulé laisse FileName vide : rien n'est écrit.
-                .FileName = ""
-                .CheckPathExists = True
-                .DefaultExt = "xml"
-                .DereferenceLinks = True
-                .Filter = "Fichiers xml (*.xml)|*.xml|Tous les fichiers (*.*)|*.*"
-                .FilterIndex = 1
-                .RestoreDirectory = True
-                .ShowDialog()
-                If .FileName <> "" Then
-                    SerializeSysKeys(.FileName, General.Sable(iNum))
-                End If
-            End With
+            Dim Nom As String = Nom_Fichier(New SaveFileDialog, "Enregistrer la sauvegarde des caractéristiques du sable sous ...", "Fichiers xml", "xml")
+            If Nom <> "" Then SerializeSysKeys(Nom, General.Sable(iNum))
         Catch ex As Exception
             MessageBox.Show("Erreur dans l'écriture des données. Aucune données sauvegardées.", "Fichier de sauvegarde des données du sable", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
@@ -172,27 +153,13 @@ Partial Class frmSable
 
     Private Sub BtnChargerSable_Click(sender As Object, e As EventArgs) Handles BtnChargerSable1.Click, BtnChargerSable2.Click
         Dim iNum As Integer = If(sender Is BtnChargerSable2, 1, 0)
-        Dim Dialog As OpenFileDialog = New OpenFileDialog
 
         Try
-            With Dialog
-                If General.Aff.msgData <> String.Empty Then
-                    .InitialDirectory = General.Aff.msgData
-                Else
-                    .InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-                End If
-                .Title = "Charger les caractéristiques d'un sable ..."
-                .FileName = ""
-                .CheckFileExists = True
-                .DefaultExt = "xml"
-                .Filter = "Fichiers xml (*.xml)|*.xml|Tous les fichiers (*.*)|*.*"
-                .FilterIndex = 1
-                .RestoreDirectory = True
-                If .ShowDialog() <> DialogResult.OK OrElse .FileName = "" Then Exit Sub
-                Using Fs As New FileStream(.FileName, FileMode.Open, FileAccess.Read)
-                    Sable(iNum) = CType(New XmlSerializer(GetType(clsSable)).Deserialize(Fs), clsSable)
-                End Using
-            End With
+            Dim Nom As String = Nom_Fichier(New OpenFileDialog, "Charger les caractéristiques d'un sable ...", "Fichiers xml", "xml")
+            If Nom = "" Then Exit Sub
+            Using Fs As New FileStream(Nom, FileMode.Open, FileAccess.Read)
+                Sable(iNum) = CType(New XmlSerializer(GetType(clsSable)).Deserialize(Fs), clsSable)
+            End Using
             Affectation(iNum)
             ' Les tamis lus sont montrés aussi dans l'onglet 0, que Lecture_Tamis relira.
             Affichage_Tamis(iNum)
