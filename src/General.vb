@@ -1887,7 +1887,7 @@ Module General
 
                     Result = Result & "  - Rapport maximal A/(A+C) - Laitier moulu : " & .EN206_A_AC_LM_CEMII.ToString("#0.00") & Environment.NewLine
 
-                    Result = Result & "  - Rapport maximal A/(A+C) - Addition calcaire catégorie A : " & .EN206_A_AC_Cal_A.ToString("#0.00") & Environment.NewLine
+                    Result = Result & "  - Rapport maximal A/(A+C) - Addition calcaire catégorie A : " & .EN206_A_AC_Cal_A_CEMII.ToString("#0.00") & Environment.NewLine
 
                     Result = Result & "  - Rapport maximal A/(A+C) - addition siliceuse de minéralogie QZ: " & .EN206_A_AC_Sil_CEMII.ToString("#0.00") & Environment.NewLine
                     With Beton.Addition
@@ -1901,7 +1901,7 @@ Module General
                                 rtf.NewLine()
                                 rtf.InsertTab()
                                 rtf.InsertTab()
-                                rtf.WriteString("  - Rapport maximal A/(A+C) - Addition calcaire catégorie A : " & Beton.EN206_A_AC_Cal_A.ToString("#0.00"))
+                                rtf.WriteString("  - Rapport maximal A/(A+C) - Addition calcaire catégorie A : " & Beton.EN206_A_AC_Cal_A_CEMII.ToString("#0.00"))
                                 rtf.NewLine()
                             Case 2
                             Case 3
@@ -1922,7 +1922,7 @@ Module General
                             Case 6
                                 rtf.NewLine()
                                 rtf.InsertTab()
-                                rtf.WriteString("  - Rapport maximal A/(A+C) - addition siliceuse de minéralogie QZ: " & Beton.EN206_A_AC_Sil.ToString("#0.00"))
+                                rtf.WriteString("  - Rapport maximal A/(A+C) - addition siliceuse de minéralogie QZ: " & Beton.EN206_A_AC_Sil_CEMII.ToString("#0.00"))
                                 rtf.NewLine()
                             Case 7
                                 rtf.NewLine()
@@ -2151,9 +2151,9 @@ Module General
                     rtf.NewLine()
 
 
-                    Result = Result & "  - Rapport maximal A/(A+C) - Addition calcaire catégorie A : " & .EN206_A_AC_Cal_A.ToString("#0.00") & Environment.NewLine
+                    Result = Result & "  - Rapport maximal A/(A+C) - Addition calcaire catégorie A : " & .EN206_A_AC_Cal_A_CEMII.ToString("#0.00") & Environment.NewLine
                     rtf.InsertTab()
-                    rtf.WriteString("  - Rapport maximal A/(A+C) - Addition calcaire catégorie A : " & .EN206_A_AC_Cal_A.ToString("#0.00"))
+                    rtf.WriteString("  - Rapport maximal A/(A+C) - Addition calcaire catégorie A : " & .EN206_A_AC_Cal_A_CEMII.ToString("#0.00"))
                     rtf.NewLine()
 
                     Result = Result & "  - Rapport maximal A/(A+C) - addition siliceuse de minéralogie QZ: " & .EN206_A_AC_Sil_CEMII.ToString("#0.00") & Environment.NewLine

@@ -153,6 +153,7 @@ Public Class frmExigence
                         Case 40 : CbFc28.Text = CbFc28.Items(7)
                         Case 45 : CbFc28.Text = CbFc28.Items(8)
                         Case 50 : CbFc28.Text = CbFc28.Items(9)
+                        Case 55 : CbFc28.Text = CbFc28.Items(10)
 
                         Case Else
                             RbtnFc.Checked = True
