@@ -421,15 +421,16 @@ Module General
     ''' <remarks></remarks>
     Public Sub Lecture_chaine_Racine(ByRef toto As String, ByRef Racine As String, ByRef NomFichier As String,
                                      ByRef Verif As Boolean)
-        ' Splits a full path at its last backslash. Racine excludes the backslash and NomFichier
+        ' Splits a full path at its last backslash or slash. Racine excludes the separator and NomFichier
         ' keeps it: "C:\a\b.txt" gives "C:\a" and "\b.txt".
         Try
             toto.Trim(" "c, ","c, ";"c, "_"c, ":"c)
 
-            ' A string without a backslash makes LastIndexOf return -1 and Substring throw. The
+            ' A string without a separator makes LastIndexOfAny return -1 and Substring throw. The
             ' catch reports it and sets Verif to False.
-            Racine = toto.Substring(0, toto.LastIndexOf("\"))
-            NomFichier = toto.Substring(toto.LastIndexOf("\"), toto.Length - toto.LastIndexOf("\"))
+            Dim sep As Integer = toto.LastIndexOfAny({"\"c, "/"c})
+            Racine = toto.Substring(0, sep)
+            NomFichier = toto.Substring(sep, toto.Length - sep)
 
         Catch ex As Exception
             MessageBox.Show("Erreur lors de la lecture de la chaine " & toto.ToString & Environment.NewLine &
@@ -578,28 +579,28 @@ Module General
             toto = LoadFile.ReadLine() 'Titre
             toto = LoadFile.ReadLine()
 
-            ' LectureGen lower-cases the name, and the paths built below use that lower-cased
-            ' form.
+            ' LectureGen checks the line; the name is taken from the line itself, since
+            ' LectureGen lower-cases it and file names keep their case.
             LectureGen(toto, titi, Verif)
             ' Exit Sub inside Try still runs the Finally block, which closes the reader.
             If Verif = False Then Exit Sub
-            Fichier_beton = titi(1)
+            Fichier_beton = toto.Trim()
             toto = LoadFile.ReadLine()
             LectureGen(toto, titi, Verif)
             If Verif = False Then Exit Sub
-            Fichier_ciment = titi(1)
+            Fichier_ciment = toto.Trim()
             toto = LoadFile.ReadLine()
             LectureGen(toto, titi, Verif)
             If Verif = False Then Exit Sub
-            Fichier_sable = titi(1)
+            Fichier_sable = toto.Trim()
             toto = LoadFile.ReadLine()
             LectureGen(toto, titi, Verif)
             If Verif = False Then Exit Sub
-            Fichier_gravillon = titi(1)
+            Fichier_gravillon = toto.Trim()
             toto = LoadFile.ReadLine()
             LectureGen(toto, titi, Verif)
             If Verif = False Then Exit Sub
-            Fichier_affaire = titi(1)
+            Fichier_affaire = toto.Trim()
 
         Catch ex As Exception
             MessageBox.Show("Le fichier de sauvegarde ne peut être lu." & Environment.NewLine &

@@ -210,6 +210,12 @@ Public Class frmLaboBeton
                 End If
                 resultat = resultat.Trim(CChar(" "), CChar(","), CChar(";"), CChar("_"), CChar(":"))
                 Aff.FileName = resultat
+                ' The input box exists only in this branch, so it is disposed here.
+                xInpBox.Dispose()
+            End If
+            ' A bare name, typed above or given by Nouveau, is saved as msgData\name.txt.
+            If Aff.FileName.IndexOfAny({"\"c, "/"c}) < 0 Then
+                Dim code_formul As String = "Formulation béton"
                 ' A data or report folder that does not exist falls back to the current directory,
                 ' with a warning, before the path is built.
                 If Not My.Computer.FileSystem.DirectoryExists(Aff.msgData) Then
@@ -227,8 +233,6 @@ Public Class frmLaboBeton
                 ' For example, msgData "D:\Projets" and the name "Essai" give
                 ' "D:\Projets\Essai.txt".
                 Aff.FileName = Aff.msgData + "\" + Aff.FileName + ".txt"
-                ' The input box exists only in this branch, so it is disposed here.
-                xInpBox.Dispose()
             End If
 
             Dim verif As Boolean = True
@@ -477,12 +481,13 @@ Public Class frmLaboBeton
         Try
             Dim tampon As String = String.Empty
             toto = toto.Trim(CChar(" "), CChar(","), CChar(";"), CChar("_"), CChar(":"))
-            ' The path is split at its last backslash, so the folder keeps no trailing backslash
-            ' and the file part keeps its leading one. For example, "C:\Projets\Essai.txt" gives
-            ' Racine "C:\Projets" and toto "\Essai.txt". A path with no backslash makes
-            ' LastIndexOf return -1, Substring throws, and Verif becomes False.
-            Racine = toto.Substring(0, toto.LastIndexOf("\"))
-            toto = toto.Substring(toto.LastIndexOf("\"), toto.Length - toto.LastIndexOf("\"))
+            ' The path is split at its last backslash or slash (Mono's dialogs give "/"), so the
+            ' folder keeps no trailing separator and the file part keeps its leading one. For
+            ' example, "C:\Projets\Essai.txt" gives Racine "C:\Projets" and toto "\Essai.txt". A
+            ' path with no separator makes Substring throw, and Verif becomes False.
+            Dim sep As Integer = toto.LastIndexOfAny({"\"c, "/"c})
+            Racine = toto.Substring(0, sep)
+            toto = toto.Substring(sep, toto.Length - sep)
         Catch ex As Exception
             MessageBox.Show("Erreur lors de la lecture du la chaine " + toto.ToString + Environment.NewLine + ex.Message + ex.StackTrace, "Module Lecture_Chaine", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Verif = False
