@@ -122,6 +122,9 @@ Partial Class frmSable
 
 
 #Region "Sauvegarde / chargement de la granulo"
+    ' Format des nombres des fichiers .granulo, quelle que soit la langue du poste
+    Private ReadOnly Inv As IFormatProvider = Globalization.CultureInfo.InvariantCulture
+
     ''' <summary>
     ''' Montre le dialogue d'enregistrement ou d'ouverture, dans le dossier des données s'il est
     ''' défini, sinon dans Mes documents, et rend le fichier choisi ; "" si le dialogue est annulé.
@@ -196,8 +199,9 @@ Partial Class frmSable
     End Sub
 
     ''' <summary>
-    ''' Écrit la granulo du sable i dans le fichier texte .granulo : un titre, la mesure et la
-    ''' masse de l'échantillon, les 23 disponibilités des tamis puis leurs 23 valeurs.
+    ''' Écrit la granulo du sable i dans le fichier texte .granulo, au format de celle des
+    ''' gravillons : un titre, la mesure et la masse de l'échantillon, les 23 disponibilités des
+    ''' tamis puis leurs 23 valeurs, nombres au format invariant.
     ''' </summary>
     Private Sub Ecriture_Fichier_Sable(ByVal i As Integer, ByVal FileName As String, ByRef enr As Boolean)
         Dim SaveFile As StreamWriter = Nothing
@@ -205,11 +209,11 @@ Partial Class frmSable
         Transfert_refus_tamisat(i)
         Try
             SaveFile = File.CreateText(FileName)
-            SaveFile.WriteLine("Fichier granulométrique Labo Béton")
             With Sable(i)
-                SaveFile.WriteLine(.Choix_mesureGranulo & " " & .Ms)
+                SaveFile.WriteLine("Fichier de granulométrie Labo Béton : " & .NomSable)
+                SaveFile.WriteLine(.Choix_mesureGranulo & " " & .Ms.ToString(Inv))
                 SaveFile.WriteLine(String.Join(" ", .Disponibilite_Tamis_Bool))
-                SaveFile.WriteLine(String.Join(" ", .Val_Tamisat_Refus))
+                SaveFile.WriteLine(String.Join(" ", .Val_Tamisat_Refus.Select(Function(v) v.ToString(Inv))))
             End With
             SaveFile.Flush()
         Catch ex As Exception
@@ -242,11 +246,11 @@ Partial Class frmSable
             Dim Vals As New List(Of Double)
             For k = 1 To 23
                 Flags.Add(CBool(Dispo(k)))
-                Vals.Add(CDbl(Valeurs(k)))
+                Vals.Add(Double.Parse(Valeurs(k), Inv))
             Next
             With Sable(i)
                 .Choix_mesureGranulo = Mesure(1)
-                .Ms = Mesure(2)
+                .Ms = Double.Parse(Mesure(2), Inv)
                 .Disponibilite_Tamis_Bool = Flags
                 .Val_Tamisat_Refus = Vals
             End With

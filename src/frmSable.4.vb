@@ -47,20 +47,19 @@ Partial Class frmSable
     ''' </summary>
     Private Sub Lecture_Tamis(ByVal i As Integer, ByRef Verif As Boolean)
         Dim Cases As CheckBox() = Cases_Tamis(i)
-        Try
-            With Sable(i)
-                Dim Cles As List(Of Double) = .Disponibilite_Tamis.Keys.ToList()
-                .Disponibilite_Tamis_Bool.Clear()
-                For k = 0 To Cles.Count - 1
-                    .Disponibilite_Tamis(Cles(k)) = Cases(k).Checked
-                    .Disponibilite_Tamis_Bool.Add(Cases(k).Checked)
-                Next
-            End With
-        Catch ex As Exception
-            MessageBox.Show("Erreur lors de la lecture des tamis du sable n°" & (i + 1).ToString & Environment.NewLine & ex.Message,
-                            "Module Lecture_Tamis", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        If Not Cases.Any(Function(c) c.Checked) Then
+            MessageBox.Show("Aucun tamis n'est coché pour le sable n°" & (i + 1).ToString, "Module Lecture_Tamis", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Verif = False
-        End Try
+            Exit Sub
+        End If
+        With Sable(i)
+            Dim Cles As List(Of Double) = .Disponibilite_Tamis.Keys.ToList()
+            .Disponibilite_Tamis_Bool.Clear()
+            For k = 0 To Cles.Count - 1
+                .Disponibilite_Tamis(Cles(k)) = Cases(k).Checked
+                .Disponibilite_Tamis_Bool.Add(Cases(k).Checked)
+            Next
+        End With
     End Sub
 #End Region
 
