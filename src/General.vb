@@ -724,21 +724,9 @@ Module General
             ' A file shorter than the layout makes ReadLine return Nothing. The next LectureGen
             ' call then throws, and the catch below sets Verif to False.
             toto = LineStream.ReadLine()
-            LectureGen(toto, titi, Verif, 1)
-            If Verif = False Then
-                LineStream.Close()
-                Exit Sub
-            Else
-                Aff.Redacteur = titi(1)
-            End If
+            Aff.Redacteur = toto
             toto = LineStream.ReadLine()
-            LectureGen(toto, titi, Verif, 1)
-            If Verif = False Then
-                LineStream.Close()
-                Exit Sub
-            Else
-                Aff.Chantier = titi(1)
-            End If
+            Aff.Chantier = toto
             toto = LineStream.ReadLine() 'nom du fichier résultat par défaut
             ' Paths take the whole raw line, so they keep their case and may contain spaces,
             ' unlike values read through LectureGen.
@@ -919,7 +907,7 @@ Module General
             End With
 
             toto = LineStream.ReadLine() 'Titre formulaire configuration Onglet Ciment Addition
-            With Ciment
+            With Beton.Ciment
                 toto = LineStream.ReadLine()
                 LectureGen(toto, titi, Verif, 3)
                 If Verif = False Then
@@ -941,7 +929,7 @@ Module General
                     End If
                 End If
             End With
-            With Addition
+            With Beton.Addition
                 toto = LineStream.ReadLine()
                 LectureGen(toto, titi, Verif, 8)
                 If Verif = False Then
@@ -1026,8 +1014,6 @@ Module General
             SaveFile.WriteLine("Fichier des valeurs par défauts Labo Béton")
 
             SaveFile.WriteLine("formulaire configuration Onglet Général")
-            ' Redacteur and Chantier are read back with Limite 1, so a value containing a space is
-            ' rejected on reading.
             SaveFile.WriteLine(Aff.Redacteur)
             SaveFile.WriteLine(Aff.Chantier)
             SaveFile.WriteLine(Aff.msgResult)
@@ -1070,12 +1056,12 @@ Module General
             End With
 
             SaveFile.WriteLine("formulaire configuration Onglet Ciment Additions")
-            With Ciment
+            With Beton.Ciment
                 SaveFile.WriteLine(.Type & " " & .Clinker & " " & .Constituant)
                 SaveFile.WriteLine(.FcE325 & " " & .FcE425 & " " & .FcE525)
             End With
 
-            With Addition
+            With Beton.Addition
                 SaveFile.WriteLine(.L_dens & " " & .L_k & " " & .LL_dens & " " & .LL_k & " " & .MK_dens & " " &
                                    .MK_k & " " & .V_dens & " " & .V_k)
                 SaveFile.WriteLine(.S_dens & " " & .S_k & " " & .D_dens & " " & .D_k & " " & .U_dens & " " &
@@ -1396,8 +1382,6 @@ Module General
         rtf.NewLine()
         rtf.NewLine()
 
-        ' The note reads the cement and addition held by Beton, not the module-level Ciment and
-        ' Addition filled by Lecture_fichier_Ini.
         With Beton.Ciment
             Select Case .Clinker
                 Case 1

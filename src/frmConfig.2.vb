@@ -182,18 +182,18 @@ Partial Public Class frmConfig
                 End If
                 ' Choix mesure de la granulo
                 .Choix_mesureGranulo = CbRefusSable.SelectedIndex
-                ' Taux d'humidité
+                ' Teneur en fines
                 If gestionderreur(TxtFines, EP1) Then
-                    .Humidite = TxtFines.Text / 100
+                    .TeneurFines = TxtFines.Text / 100
                 Else
-                    msg = msg & "Défaut de lecture sur Sable: humidité." & Environment.NewLine
+                    msg = msg & "Défaut de lecture sur Sable: teneur en fines." & Environment.NewLine
                     Verif = False
                 End If
                 ' module de finesse cible
                 If gestionderreur(TxtMfCible, EP1) Then
-                    .Humidite = TxtMfCible.Text / 100
+                    .mfCible = TxtMfCible.Text
                 Else
-                    msg = msg & "Défaut de lecture sur Sable: humidité." & Environment.NewLine
+                    msg = msg & "Défaut de lecture sur Sable: module de finesse cible." & Environment.NewLine
                     Verif = False
                 End If
             End With
@@ -353,7 +353,7 @@ Partial Public Class frmConfig
             ' ferme la classe Ciment
 
             '_________________________ LES ADDITIONS  _________________________
-            With Addition
+            With Beton.Addition
                 ' Pour calcaire A 
                 If gestionderreur(TxtFcalcaireCatA, EP1) Then
                     ' Each addition has a density and a k coefficient, read as a pair. A fault in

@@ -252,7 +252,7 @@ Partial Public Class frmConfig
             TxtClasseVrai525.Text = .FcE525.ToString("#0")
         End With
         'Affichage onglet ajout
-        With Addition
+        With Beton.Addition
             ' Each addition has a density and a k value. All are shown with two decimals in the
             ' current culture.
             TxtFcalcaireCatA.Text = .L_dens.ToString("#0.00")

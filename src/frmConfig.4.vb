@@ -33,7 +33,7 @@ Partial Public Class frmConfig
                 BtnHlpCimentCaractéristique.Left = 159
                 BtnHlpCimentCaractéristique.Top = 45
                 ' "#0.00" always writes two decimals, so 3.1 becomes "3.10".
-                TxtDensiteCiment.Text = Ciment.Densite_CEM_I.ToString("#0.00")
+                TxtDensiteCiment.Text = Beton.Ciment.Densite_CEM_I.ToString("#0.00")
             Case 1
                 CbType.Text = CbType.Items(1).ToString
                 ' The list is cleared before refilling so switching between types never stacks A/B
@@ -62,23 +62,23 @@ Partial Public Class frmConfig
         ' outside 0–8 leaves the density text unchanged.
         Select Case CbSousClasse.SelectedIndex
             Case 0
-                TxtDensiteCiment.Text = Ciment.Densite_CEM_II_S.ToString("#0.00")
+                TxtDensiteCiment.Text = Beton.Ciment.Densite_CEM_II_S.ToString("#0.00")
             Case 1
-                TxtDensiteCiment.Text = Ciment.Densite_CEM_II_D.ToString("#0.00")
+                TxtDensiteCiment.Text = Beton.Ciment.Densite_CEM_II_D.ToString("#0.00")
             Case 2
-                TxtDensiteCiment.Text = Ciment.Densite_CEM_II_III.ToString("#0.00")
+                TxtDensiteCiment.Text = Beton.Ciment.Densite_CEM_II_III.ToString("#0.00")
             Case 3
-                TxtDensiteCiment.Text = Ciment.Densite_CEM_II_III.ToString("#0.00")
+                TxtDensiteCiment.Text = Beton.Ciment.Densite_CEM_II_III.ToString("#0.00")
             Case 4
-                TxtDensiteCiment.Text = Ciment.Densite_CEM_II_VW.ToString("#0.00")
+                TxtDensiteCiment.Text = Beton.Ciment.Densite_CEM_II_VW.ToString("#0.00")
             Case 5
-                TxtDensiteCiment.Text = Ciment.Densite_CEM_II_VW.ToString("#0.00")
+                TxtDensiteCiment.Text = Beton.Ciment.Densite_CEM_II_VW.ToString("#0.00")
             Case 6
-                TxtDensiteCiment.Text = Ciment.Densite_CEM_II_III.ToString("#0.00")
+                TxtDensiteCiment.Text = Beton.Ciment.Densite_CEM_II_III.ToString("#0.00")
             Case 7
-                TxtDensiteCiment.Text = Ciment.Densite_CEM_II_L.ToString("#0.00")
+                TxtDensiteCiment.Text = Beton.Ciment.Densite_CEM_II_L.ToString("#0.00")
             Case 8
-                TxtDensiteCiment.Text = Ciment.Densite_CEM_II_L.ToString("#0.00")
+                TxtDensiteCiment.Text = Beton.Ciment.Densite_CEM_II_L.ToString("#0.00")
         End Select
     End Sub
 

@@ -2,12 +2,12 @@ Imports System.IO
 Partial Public Class frmConfig
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmConfig_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub frmConfig_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
 
     End Sub
 
-    Private Sub frmConfig_Load(sender As Object, e As EventArgs)
+    Private Sub frmConfig_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' The flag is True for success and False for failure, so each "If Not _err" below is the
         ' failure path.
         Dim _err As Boolean
