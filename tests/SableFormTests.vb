@@ -1,5 +1,4 @@
 Imports System.Globalization
-Imports System.Reflection
 
 Public Class SableFormTests
 
@@ -24,7 +23,7 @@ Public Class SableFormTests
     Private Shared Sub Saisir(frm As frmSable, CbT As ComboBox, TxtR As TextBox, Tamis As Double, Valeur As String)
         CbT.Text = Tamis.ToString(CultureInfo.InvariantCulture)
         TxtR.Text = Valeur
-        GetType(frmSable).GetMethod("TextRefus_LostFocus", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {TxtR, EventArgs.Empty})
+        Appel(frm, "TextRefus_LostFocus", TxtR, EventArgs.Empty)
     End Sub
 
     <Fact>
