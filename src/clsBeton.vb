@@ -138,8 +138,7 @@ Option Strict On
     Private _Delai As Integer = 0
 
     ''' <summary>
-    ''' _MajFines is reachable from outside only through the read-only PlastifiantMajFines in the
-    ''' admixture region.
+    ''' _MajFines is reachable from outside through PlastifiantMajFines in the admixture region.
     ''' </summary>
     Private _MajFines As Boolean = False
 
@@ -397,13 +396,15 @@ Option Strict On
     End Property
 
     ''' <summary>
-    ''' This exposes _MajFines, the field declared among the general properties. There is no public
-    ''' setter.
+    ''' This exposes _MajFines, the field declared among the general properties.
     ''' </summary>
-    Public ReadOnly Property PlastifiantMajFines As Boolean
+    Public Property PlastifiantMajFines As Boolean
         Get
             Return Me._MajFines
         End Get
+        Set(ByVal value As Boolean)
+            Me._MajFines = value
+        End Set
     End Property
 
     Public Property PlastifiantAdjType As Integer
