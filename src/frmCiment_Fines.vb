@@ -182,14 +182,14 @@ Public Class frmCiment_Fines
     ''' </summary>
     Private Sub Densite_Famille()
         If CbType.SelectedIndex = 0 Then
-            TxtDensite.Text = Ciment.Densite_CEM_I.ToString("#0.00")
+            TxtDensite.Text = Beton.Ciment.Densite_CEM_I.ToString("#0.00")
         Else
             Select Case CbSousClasse.SelectedIndex
-                Case 0 : TxtDensite.Text = Ciment.Densite_CEM_II_S.ToString("#0.00")
-                Case 1 : TxtDensite.Text = Ciment.Densite_CEM_II_D.ToString("#0.00")
-                Case 2, 3, 6 : TxtDensite.Text = Ciment.Densite_CEM_II_III.ToString("#0.00")
-                Case 4, 5 : TxtDensite.Text = Ciment.Densite_CEM_II_VW.ToString("#0.00")
-                Case 7, 8 : TxtDensite.Text = Ciment.Densite_CEM_II_L.ToString("#0.00")
+                Case 0 : TxtDensite.Text = Beton.Ciment.Densite_CEM_II_S.ToString("#0.00")
+                Case 1 : TxtDensite.Text = Beton.Ciment.Densite_CEM_II_D.ToString("#0.00")
+                Case 2, 3, 6 : TxtDensite.Text = Beton.Ciment.Densite_CEM_II_III.ToString("#0.00")
+                Case 4, 5 : TxtDensite.Text = Beton.Ciment.Densite_CEM_II_VW.ToString("#0.00")
+                Case 7, 8 : TxtDensite.Text = Beton.Ciment.Densite_CEM_II_L.ToString("#0.00")
             End Select
         End If
     End Sub
@@ -215,7 +215,7 @@ Public Class frmCiment_Fines
     Private Sub CbAddition_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CbAddition.SelectedIndexChanged
         Dim i As Integer = CbAddition.SelectedIndex
         If i > 0 Then
-            With Addition
+            With Beton.Addition
                 TxtMV.Text = {.L_dens, .LL_dens, .V_dens, .S_dens, .D_dens, .U_dens, .MK_dens}(i - 1).ToString("#0.00")
                 TxtK.Text = {.L_k, .LL_k, .V_k, .S_k, .D_k, .U_k, .MK_k}(i - 1).ToString("#0.00")
             End With

@@ -43,7 +43,7 @@ Public Class CimentAdjuvantTests
     ''' viennent des valeurs de famille ; la classe vraie saisie est gardée pour la classe 52,5.
     ''' </summary>
     Private Function CimentCendreVolante(k As String) As frmCiment_Fines
-        Addition.V_k = 0.6
+        Beton.Addition.V_k = 0.6
         Dim F As New frmCiment_Fines
         F.Show()
         F.CbType.SelectedIndex = 1
@@ -72,11 +72,11 @@ Public Class CimentAdjuvantTests
             Assert.Equal(2, .Prise)
             Assert.Equal(65, .FcE)
             Assert.Equal(65, .FcE525)
-            Assert.Equal(Ciment.Densite_CEM_II_VW, .Densite)
+            Assert.Equal(Beton.Ciment.Densite_CEM_II_VW, .Densite)
         End With
         With Beton.Addition
             Assert.Equal(3, .Addition)
-            Assert.Equal(Addition.V_dens, .MV)
+            Assert.Equal(Beton.Addition.V_dens, .MV)
             Assert.Equal(0.6, .k)
         End With
     End Sub
