@@ -14,4 +14,25 @@ Friend Module Outils
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Lance l'action ; chaque boîte de message ouverte pendant ce temps est fermée par un Timer.
+    ''' Rend les titres des boîtes fermées.
+    ''' </summary>
+    Friend Function Messages(action As Action) As List(Of String)
+        Dim titres As New List(Of String)
+        Dim fermeture As New Timer With {.Interval = 100}
+        AddHandler fermeture.Tick, Sub()
+                                       For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+                                           titres.Add(m.Text) : m.Close()
+                                       Next
+                                   End Sub
+        fermeture.Start()
+        Try
+            action()
+        Finally
+            fermeture.Dispose()
+        End Try
+        Return titres
+    End Function
+
 End Module

@@ -1,0 +1,90 @@
+Public Class FormulationTests
+
+    ''' <summary>
+    ''' Un projet ordinaire : un sable 0/4, un gravillon 4/20, un CEM I 42,5, l'EN 206 (2012) en XC1.
+    ''' Les granulométries sont saisies en tamisats cumulés (%), comme les formulaires les rangent.
+    ''' </summary>
+    Private Sub Projet(methode As Integer)
+        General.Initialisation()
+        Beton.Formulation = methode
+        Beton.EN206 = 1
+        Beton.XC1 = True
+        Beton.Fck = 25
+        If methode = 2 Then Beton.Slump = 3
+        With Sable(0)
+            .ds = 0 : .Dms = 4 : .Choix_mesureGranulo = 4
+            .Disponibilite_Tamis_Bool = Enumerable.Repeat(True, 23).ToList()
+            .Val_Tamisat_Refus = New List(Of Double) From {2, 3, 4, 5, 8, 10, 14, 20, 28, 35, 45, 55, 62, 70, 78, 85, 90, 95, 98, 100, 100, 100, 100}
+        End With
+        With Gravillon(0)
+            .dg = 4 : .Dmg = 20 : .Choix_mesureGranulo = 4
+            .Disponibilite_Tamis_Bool = Enumerable.Repeat(True, 20).ToList()
+            .Val_Tamisat_Refus = New List(Of Double) From {0, 0, 0, 1, 1, 2, 4, 8, 15, 25, 40, 55, 75, 95, 100, 100, 100, 100, 100, 100}
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Comme MnuFormulBeton_Click : Calcul.Formulation dans un RtfAnsiTextWriter, puis Generate.
+    ''' </summary>
+    Private Function Note(ByRef Verif As Boolean) As String
+        Dim sw As New StringWriter
+        Dim rtf As New To_Rtf.RtfAnsiTextWriter(sw, New Font(FontFamily.GenericSerif, 12, FontStyle.Regular))
+        Dim ok = True
+        Messages(Sub() Calcul.Formulation(rtf, ok))
+        Verif = ok
+        rtf.Generate()
+        Return sw.ToString()
+    End Function
+
+    <Theory>
+    <InlineData(1, "  - Ciment : ")>
+    <InlineData(2, "  - Ciment CEM I : ")>
+    Public Sub Note_TientSesSectionsEtLesQuantitesCalculees(methode As Integer, ligneCiment As String)
+        Projet(methode)
+        Dim ok As Boolean
+        Dim rtf = Note(ok)
+        Assert.True(ok)
+        Assert.StartsWith("{\rtf1", rtf)
+        Assert.Contains("1 - Rappel des hypoth\u232?ses", rtf)
+        Assert.Contains("\pict\pngblip", rtf)
+        Assert.InRange(Beton.C, 250, 500)
+        Assert.InRange(Beton.Eau, 150, 260)
+        Assert.InRange(Sable(0).Masse + Gravillon(0).Masse, 1500, 2000)
+        Assert.Contains(ligneCiment & Beton.C & " kg.", rtf)
+        Assert.Contains("  - Eau : " & Beton.Eau & " L.", rtf)
+        Assert.Contains("  - Sable n\u176?1 : " & Sable(0).Masse & " kg.", rtf)
+        Assert.Contains("  - Gravillon n\u176?1 : " & Gravillon(0).Masse & " kg.", rtf)
+    End Sub
+
+    <Fact>
+    Public Sub CompositionGranulaire_OuvreLesCourbesDuMelange()
+        Projet(1)
+        Dim ok As Boolean
+        Note(ok)
+        Messages(Sub() Calcul.Squelette_Granulaire(ok))
+        Assert.True(ok)
+        Assert.InRange(Sable(0).S_Vs, 1, 99)
+        Using f As New frmCompGranul
+            Messages(Sub() f.Show())
+            Assert.True(f.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeuxSables_ModuleDeFinesseCibleHorsDAtteinte_CalculArrete()
+        Projet(1)
+        Beton.NbSable = 2
+        Sable.Add(New clsSable)
+        With Sable(1)
+            .ds = 0 : .Dms = 4 : .Choix_mesureGranulo = 4
+            .Disponibilite_Tamis_Bool = Enumerable.Repeat(True, 23).ToList()
+            .Val_Tamisat_Refus = New List(Of Double)(Sable(0).Val_Tamisat_Refus)
+        End With
+        Sable(0).mfCible = 3.5
+        Dim ok As Boolean
+        Dim rtf = Note(ok)
+        Assert.False(ok)
+        Assert.DoesNotContain("Composition pond\u233?rale", rtf)
+    End Sub
+
+End Class
