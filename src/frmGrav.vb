@@ -129,7 +129,7 @@ Partial Public Class frmGrav
     Private Sub LectureGranulo(i As Integer, ByRef enr As Boolean)
         Dim TxtMt As TextBox = If(i = 0, TextMt, TextMt2)
         Dim Cb As ComboBox = If(i = 0, CbRefus, CbRefus2)
-        If Not gestionderreur(TxtMt, EP1) OrElse CDbl(TxtMt.Text) < 0 Then
+        If Not gestionderreur(TxtMt, EP1) Then
             enr = False
         ElseIf Cb.SelectedIndex < 0 Then
             EP1.SetError(Cb, "Choisissez la mesure de la granulométrie")
