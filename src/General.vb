@@ -421,15 +421,16 @@ Module General
     ''' <remarks></remarks>
     Public Sub Lecture_chaine_Racine(ByRef toto As String, ByRef Racine As String, ByRef NomFichier As String,
                                      ByRef Verif As Boolean)
-        ' Splits a full path at its last backslash. Racine excludes the backslash and NomFichier
+        ' Splits a full path at its last backslash or slash. Racine excludes the separator and NomFichier
         ' keeps it: "C:\a\b.txt" gives "C:\a" and "\b.txt".
         Try
             toto.Trim(" "c, ","c, ";"c, "_"c, ":"c)
 
-            ' A string without a backslash makes LastIndexOf return -1 and Substring throw. The
+            ' A string without a separator makes LastIndexOfAny return -1 and Substring throw. The
             ' catch reports it and sets Verif to False.
-            Racine = toto.Substring(0, toto.LastIndexOf("\"))
-            NomFichier = toto.Substring(toto.LastIndexOf("\"), toto.Length - toto.LastIndexOf("\"))
+            Dim sep As Integer = toto.LastIndexOfAny({"\"c, "/"c})
+            Racine = toto.Substring(0, sep)
+            NomFichier = toto.Substring(sep, toto.Length - sep)
 
         Catch ex As Exception
             MessageBox.Show("Erreur lors de la lecture de la chaine " & toto.ToString & Environment.NewLine &
@@ -578,28 +579,28 @@ Module General
             toto = LoadFile.ReadLine() 'Titre
             toto = LoadFile.ReadLine()
 
-            ' LectureGen lower-cases the name, and the paths built below use that lower-cased
-            ' form.
+            ' LectureGen checks the line; the name is taken from the line itself, since
+            ' LectureGen lower-cases it and file names keep their case.
             LectureGen(toto, titi, Verif)
             ' Exit Sub inside Try still runs the Finally block, which closes the reader.
             If Verif = False Then Exit Sub
-            Fichier_beton = titi(1)
+            Fichier_beton = toto.Trim()
             toto = LoadFile.ReadLine()
             LectureGen(toto, titi, Verif)
             If Verif = False Then Exit Sub
-            Fichier_ciment = titi(1)
+            Fichier_ciment = toto.Trim()
             toto = LoadFile.ReadLine()
             LectureGen(toto, titi, Verif)
             If Verif = False Then Exit Sub
-            Fichier_sable = titi(1)
+            Fichier_sable = toto.Trim()
             toto = LoadFile.ReadLine()
             LectureGen(toto, titi, Verif)
             If Verif = False Then Exit Sub
-            Fichier_gravillon = titi(1)
+            Fichier_gravillon = toto.Trim()
             toto = LoadFile.ReadLine()
             LectureGen(toto, titi, Verif)
             If Verif = False Then Exit Sub
-            Fichier_affaire = titi(1)
+            Fichier_affaire = toto.Trim()
 
         Catch ex As Exception
             MessageBox.Show("Le fichier de sauvegarde ne peut être lu." & Environment.NewLine &
@@ -724,21 +725,9 @@ Module General
             ' A file shorter than the layout makes ReadLine return Nothing. The next LectureGen
             ' call then throws, and the catch below sets Verif to False.
             toto = LineStream.ReadLine()
-            LectureGen(toto, titi, Verif, 1)
-            If Verif = False Then
-                LineStream.Close()
-                Exit Sub
-            Else
-                Aff.Redacteur = titi(1)
-            End If
+            Aff.Redacteur = toto
             toto = LineStream.ReadLine()
-            LectureGen(toto, titi, Verif, 1)
-            If Verif = False Then
-                LineStream.Close()
-                Exit Sub
-            Else
-                Aff.Chantier = titi(1)
-            End If
+            Aff.Chantier = toto
             toto = LineStream.ReadLine() 'nom du fichier résultat par défaut
             ' Paths take the whole raw line, so they keep their case and may contain spaces,
             ' unlike values read through LectureGen.
@@ -919,7 +908,7 @@ Module General
             End With
 
             toto = LineStream.ReadLine() 'Titre formulaire configuration Onglet Ciment Addition
-            With Ciment
+            With Beton.Ciment
                 toto = LineStream.ReadLine()
                 LectureGen(toto, titi, Verif, 3)
                 If Verif = False Then
@@ -941,7 +930,7 @@ Module General
                     End If
                 End If
             End With
-            With Addition
+            With Beton.Addition
                 toto = LineStream.ReadLine()
                 LectureGen(toto, titi, Verif, 8)
                 If Verif = False Then
@@ -1026,8 +1015,6 @@ Module General
             SaveFile.WriteLine("Fichier des valeurs par défauts Labo Béton")
 
             SaveFile.WriteLine("formulaire configuration Onglet Général")
-            ' Redacteur and Chantier are read back with Limite 1, so a value containing a space is
-            ' rejected on reading.
             SaveFile.WriteLine(Aff.Redacteur)
             SaveFile.WriteLine(Aff.Chantier)
             SaveFile.WriteLine(Aff.msgResult)
@@ -1070,12 +1057,12 @@ Module General
             End With
 
             SaveFile.WriteLine("formulaire configuration Onglet Ciment Additions")
-            With Ciment
+            With Beton.Ciment
                 SaveFile.WriteLine(.Type & " " & .Clinker & " " & .Constituant)
                 SaveFile.WriteLine(.FcE325 & " " & .FcE425 & " " & .FcE525)
             End With
 
-            With Addition
+            With Beton.Addition
                 SaveFile.WriteLine(.L_dens & " " & .L_k & " " & .LL_dens & " " & .LL_k & " " & .MK_dens & " " &
                                    .MK_k & " " & .V_dens & " " & .V_k)
                 SaveFile.WriteLine(.S_dens & " " & .S_k & " " & .D_dens & " " & .D_k & " " & .U_dens & " " &
@@ -1396,8 +1383,6 @@ Module General
         rtf.NewLine()
         rtf.NewLine()
 
-        ' The note reads the cement and addition held by Beton, not the module-level Ciment and
-        ' Addition filled by Lecture_fichier_Ini.
         With Beton.Ciment
             Select Case .Clinker
                 Case 1
