@@ -1,14 +1,7 @@
 Imports System.Globalization
-Imports System.Reflection
 Imports System.Threading
 
 Public Class GravTests
-
-    ' Appelle une procédure privée du formulaire, comme le fait l'événement qu'elle gère
-    Private Shared Function Appel(f As frmGrav, Nom As String, ParamArray Args() As Object) As Object()
-        GetType(frmGrav).GetMethod(Nom, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, Args)
-        Return Args
-    End Function
 
     ' Projet neuf à un gravillon ; le formulaire s'ouvre sur l'onglet des tamis
     Private Shared Function Ouverture() As frmGrav
@@ -23,7 +16,7 @@ Public Class GravTests
     Private Shared Sub Saisie_Tamis(f As frmGrav, Tamis As String, Valeur As String)
         f.CbTamis.Text = Tamis
         f.TextRefus.Text = Valeur
-        Appel(f, "TextRefus_LostFocus", f.TextRefus, EventArgs.Empty)
+        Appel(f, "TextRefus_LostFocus")
     End Sub
 
     <Fact>
@@ -39,7 +32,7 @@ Public Class GravTests
         f.TextMt.Text = "1000"
         f.TxtDensiteSeche.Text = "2.65"
         Saisie_Tamis(f, "12.5", "300")
-        Appel(f, "BtnOK_Click", f.BtnOK, EventArgs.Empty)
+        Appel(f, "BtnOK_Click")
 
         Dim g = Gravillon(0)
         Assert.True(f.IsDisposed)
@@ -66,12 +59,17 @@ Public Class GravTests
         Saisie_Tamis(f, "12.5", "12.5")
         Saisie_Tamis(f, "5", "64")
         Dim Fichier As String = Path.Combine(Path.GetTempPath(), "GravTests.granulo")
-        Dim enr As Boolean = Appel(f, "LectureGranulo", 0, True)(1)
-        Assert.True(Appel(f, "Ecriture_Fichier_Gravillon", 0, Fichier, enr)(2))
+        Dim Granulo() As Object = {0, True}                     ' comme BtnGranuloSauvegarde, sans la boîte de dialogue
+        Appel(f, "LectureGranulo", Granulo)
+        Dim Ecriture() As Object = {0, Fichier, Granulo(1)}
+        Appel(f, "Ecriture_Fichier_Gravillon", Ecriture)
+        Assert.True(Ecriture(2))
 
         Dim Avant = Gravillon(0)
         Gravillon(0) = New clsGravillon
-        Assert.True(Appel(f, "Lecture_Fichier_Gravillon", 0, Fichier, True)(2))
+        Dim Lecture() As Object = {0, Fichier, True}            ' comme BtnCharger, sans la boîte de dialogue
+        Appel(f, "Lecture_Fichier_Gravillon", Lecture)
+        Assert.True(Lecture(2))
         Dim g = Gravillon(0)
         Assert.Equal(2, g.Choix_mesureGranulo)
         Assert.Equal(1200.0, g.Mg)
@@ -88,7 +86,7 @@ Public Class GravTests
         f.TextNom.Text = "Gravillon 6/14"
         f.TextMt.Text = "1000"
         f.TxtDensiteSeche.Text = ""
-        Appel(f, "BtnOK_Click", f.BtnOK, EventArgs.Empty)
+        Appel(f, "BtnOK_Click")
 
         Assert.False(f.IsDisposed)
         Assert.NotEqual("", f.EP1.GetError(f.TxtDensiteSeche))
