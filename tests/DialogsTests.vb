@@ -1,0 +1,74 @@
+Imports System.IO.Compression
+
+Public Class DialogsTests
+
+    ''' <summary>
+    ''' Runs action; every modal window it opens (the program's message boxes, InputBox) is handed
+    ''' to repond by a WinForms timer, which must close it.
+    ''' </summary>
+    Private Shared Sub Pendant(action As Action, repond As Action(Of Form))
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                   repond(f)
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens the help of topic sujet with, as working folder, a folder whose Aide holds the given
+    ''' pages unpacked from the built Aide.zip (all of them for Nothing). Returns the number of
+    ''' message boxes met and whether the help window is still open.
+    ''' </summary>
+    Private Shared Function Aide(sujet As Integer, pages As String()) As Tuple(Of Integer, Boolean)
+        Initialisation()
+        Dim courant = Directory.GetCurrentDirectory()
+        Dim dossier = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(Path.Combine(dossier, "Aide"))
+        Using zip = ZipFile.OpenRead(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Aide.zip"))
+            For Each entree In zip.Entries.Where(Function(z) pages Is Nothing OrElse pages.Contains(z.Name))
+                entree.ExtractToFile(Path.Combine(dossier, "Aide", entree.Name))
+            Next
+        End Using
+        Dim fenetre As New frmAide
+        Dim messages = 0
+        Try
+            Directory.SetCurrentDirectory(dossier)
+            Aff.FichierAide = sujet
+            Pendant(Sub() fenetre.Show(), Sub(f)
+                                              messages += 1
+                                              f.Close()
+                                          End Sub)
+            Return Tuple.Create(messages, Not fenetre.IsDisposed AndAlso fenetre.Visible)
+        Finally
+            fenetre.Dispose()
+            Directory.SetCurrentDirectory(courant)
+            Directory.Delete(dossier, True)
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub Aide_ChaqueSujetTrouveSaPageDansAideZip()
+        For sujet = 0 To 38
+            Assert.Equal(Tuple.Create(0, True), Aide(sujet, Nothing))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Aide_LeNumeroDuSujetMeneASaPage()
+        Assert.Equal(Tuple.Create(0, True), Aide(24, {"Exigence_TabKdg.mht"}))
+        Assert.Equal(Tuple.Create(0, True), Aide(99, {"NoAide.mht"}))
+    End Sub
+
+    <Fact>
+    Public Sub Aide_PageAbsente_PrevientEtFermeLaFenetre()
+        Assert.Equal(Tuple.Create(1, False), Aide(24, {"NoAide.mht"}))
+    End Sub
+
+End Class
