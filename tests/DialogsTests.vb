@@ -22,11 +22,11 @@ Public Class DialogsTests
     End Sub
 
     ''' <summary>
-    ''' Opens the help of topic sujet with, as working folder, a folder whose Aide holds the given
-    ''' pages unpacked from the built Aide.zip (all of them for Nothing). Returns the number of
-    ''' message boxes met and whether the help window is still open.
+    ''' Runs ouvre (which opens a help window) with, as working folder, a folder whose Aide holds
+    ''' the given pages unpacked from the built Aide.zip (all of them for Nothing). Returns the
+    ''' number of message boxes met and whether a help window is open.
     ''' </summary>
-    Private Shared Function Aide(sujet As Integer, pages As String()) As Tuple(Of Integer, Boolean)
+    Private Shared Function Aide(ouvre As Action, pages As String()) As Tuple(Of Integer, Boolean)
         Initialisation()
         Dim courant = Directory.GetCurrentDirectory()
         Dim dossier = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
@@ -36,39 +36,50 @@ Public Class DialogsTests
                 entree.ExtractToFile(Path.Combine(dossier, "Aide", entree.Name))
             Next
         End Using
-        Dim fenetre As New frmAide
         Dim messages = 0
         Try
             Directory.SetCurrentDirectory(dossier)
-            Aff.FichierAide = sujet
-            Pendant(Sub() fenetre.Show(), Sub(f)
-                                              messages += 1
-                                              f.Close()
-                                          End Sub)
-            Return Tuple.Create(messages, Not fenetre.IsDisposed AndAlso fenetre.Visible)
+            Pendant(ouvre, Sub(f)
+                               messages += 1
+                               f.Close()
+                           End Sub)
+            Return Tuple.Create(messages, Application.OpenForms.OfType(Of frmAide)().Any(Function(f) f.Visible))
         Finally
-            fenetre.Dispose()
+            For Each f In Application.OpenForms.OfType(Of frmAide)().ToList()
+                f.Dispose()
+            Next
             Directory.SetCurrentDirectory(courant)
             Directory.Delete(dossier, True)
         End Try
     End Function
 
+    ''' <summary>Opens the help window of a topic number as the help buttons do.</summary>
+    Private Shared Sub Sujet(numero As Integer)
+        Aff.FichierAide = numero
+        Call New frmAide().Show()
+    End Sub
+
+    <Fact>
+    Public Sub Aide_LeBoutonMeneALaPageDeSonSujet()
+        ' The help button of frmExigence's Kdg table shows topic 24, Exigence_TabKdg.mht.
+        Assert.Equal(Tuple.Create(0, True), Aide(Sub() Appel(New frmExigence, "BtnHlpAmendementENS_Click"), {"Exigence_TabKdg.mht"}))
+    End Sub
+
     <Fact>
     Public Sub Aide_ChaqueSujetTrouveSaPageDansAideZip()
-        For sujet = 0 To 38
-            Assert.Equal(Tuple.Create(0, True), Aide(sujet, Nothing))
+        For numero = 0 To 38
+            Assert.Equal(Tuple.Create(0, True), Aide(Sub() Sujet(numero), Nothing))
         Next
     End Sub
 
     <Fact>
-    Public Sub Aide_LeNumeroDuSujetMeneASaPage()
-        Assert.Equal(Tuple.Create(0, True), Aide(24, {"Exigence_TabKdg.mht"}))
-        Assert.Equal(Tuple.Create(0, True), Aide(99, {"NoAide.mht"}))
+    Public Sub Aide_SujetInconnu_PageNoAide()
+        Assert.Equal(Tuple.Create(0, True), Aide(Sub() Sujet(99), {"NoAide.mht"}))
     End Sub
 
     <Fact>
     Public Sub Aide_PageAbsente_PrevientEtFermeLaFenetre()
-        Assert.Equal(Tuple.Create(1, False), Aide(24, {"NoAide.mht"}))
+        Assert.Equal(Tuple.Create(1, False), Aide(Sub() Sujet(24), {"NoAide.mht"}))
     End Sub
 
 End Class
