@@ -4,12 +4,16 @@ Public Class DialogsTests
 
     ''' <summary>
     ''' Runs action; every modal window it opens (the program's message boxes, InputBox) is handed
-    ''' to repond by a WinForms timer, which must close it.
+    ''' once to repond by a WinForms timer.
     ''' </summary>
     Private Shared Sub Pendant(action As Action, repond As Action(Of Form))
         Dim t As New Timer With {.Interval = 100}
+        Dim vus As New List(Of Form)
         AddHandler t.Tick, Sub()
+                               ' A window that repond left open is closed at the next tick.
                                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                   If vus.Contains(f) Then f.Close() : Continue For
+                                   vus.Add(f)
                                    repond(f)
                                Next
                            End Sub
