@@ -213,10 +213,59 @@ Partial Class frmSable
         frmAid2.Show()
     End Sub
 
-    Private Sub BtnHlpHumidite_Click(sender As Object, e As EventArgs) Handles BtnHlpHumidite.Click
+    Private Sub BtnHlpHumidite_Click(sender As Object, e As EventArgs) Handles BtnHlpHumidite.Click, BtnHlpHumidite2.Click
         Dim frmAid2 As New frmAide
         Aff.FichierAide = 4
         frmAid2.Show()
+    End Sub
+
+    Private Sub BtnHlpTamis_Click(sender As Object, e As EventArgs) Handles BtnHlpTamis.Click
+        Dim frmAid2 As New frmAide
+        Aff.FichierAide = 16
+        frmAid2.Show()
+    End Sub
+
+    Private Sub RbtnHlpFines_Click(sender As Object, e As EventArgs) Handles RbtnHlpFines1.Click, RbtnHlpFines2.Click
+        Dim frmAid2 As New frmAide
+        Aff.FichierAide = 26
+        frmAid2.Show()
+    End Sub
+
+    Private Sub BtnHlpWabs_Click(sender As Object, e As EventArgs) Handles BtnHlpWabs.Click, BtnHlpWabs2.Click
+        Dim frmAid2 As New frmAide
+        Aff.FichierAide = 30
+        frmAid2.Show()
+    End Sub
+
+    Private Sub BtnHlpCorrecteur_Click(sender As Object, e As EventArgs) Handles BtnHlpCorrecteur1.Click, BtnHlpCorrecteur2.Click
+        Dim frmAid2 As New frmAide
+        Aff.FichierAide = 36
+        frmAid2.Show()
+    End Sub
+#End Region
+
+#Region "Réinitialisation"
+    Private Sub BtnReinitialisationSable1_Click(sender As Object, e As EventArgs) Handles BtnReinitialisationSable1.Click
+        ' As for the gravel: with two sands only index 0 is replaced, so the second keeps its place.
+        Select Case Sable.Count
+            Case 1
+                Sable.Clear()
+                Sable.Add(New clsSable)
+                Me.Text = "Laboratoire béton  :  [  ]"
+            Case 2
+                Sable.RemoveAt(0)
+                Sable.Insert(0, New clsSable)
+        End Select
+        Affichage_Tamis(0)
+        Affichage_Sable(0, Sable(0).Choix_mesureGranulo)
+    End Sub
+
+    Private Sub BtnReinitialisationSable2_Click(sender As Object, e As EventArgs) Handles BtnReinitialisationSable2.Click
+        If Sable.Count = 2 Then
+            Sable.RemoveAt(1)
+            Sable.Insert(1, New clsSable)
+            Affichage_Sable(1, Sable(1).Choix_mesureGranulo)
+        End If
     End Sub
 #End Region
 
