@@ -3,29 +3,6 @@ Imports System.IO.Compression
 Public Class DialogsTests
 
     ''' <summary>
-    ''' Runs action; every modal window it opens (the program's message boxes, InputBox) is handed
-    ''' once to repond by a WinForms timer.
-    ''' </summary>
-    Private Shared Sub Pendant(action As Action, repond As Action(Of Form))
-        Dim t As New Timer With {.Interval = 100}
-        Dim vus As New List(Of Form)
-        AddHandler t.Tick, Sub()
-                               ' A window that repond left open is closed at the next tick.
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                   If vus.Contains(f) Then f.Close() : Continue For
-                                   vus.Add(f)
-                                   repond(f)
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
-
-    ''' <summary>
     ''' Runs ouvre (which opens a help window) with, as working folder, a folder whose Aide holds
     ''' the given pages unpacked from the built Aide.zip (all of them for Nothing). Returns the
     ''' number of message boxes met and whether a help window is open.
@@ -40,14 +17,10 @@ Public Class DialogsTests
                 entree.ExtractToFile(Path.Combine(dossier, "Aide", entree.Name))
             Next
         End Using
-        Dim messages = 0
         Try
             Directory.SetCurrentDirectory(dossier)
-            Pendant(ouvre, Sub(f)
-                               messages += 1
-                               f.Close()
-                           End Sub)
-            Return Tuple.Create(messages, Application.OpenForms.OfType(Of frmAide)().Any(Function(f) f.Visible))
+            Dim n = Messages(ouvre).Count
+            Return Tuple.Create(n, Application.OpenForms.OfType(Of frmAide)().Any(Function(f) f.Visible))
         Finally
             For Each f In Application.OpenForms.OfType(Of frmAide)().ToList()
                 f.Dispose()
@@ -84,6 +57,48 @@ Public Class DialogsTests
     <Fact>
     Public Sub Aide_PageAbsente_PrevientEtFermeLaFenetre()
         Assert.Equal(Tuple.Create(1, False), Aide(Sub() Sujet(24), {"NoAide.mht"}))
+    End Sub
+
+    ''' <summary>
+    ''' Fichier > Nouveau on the main window; a WinForms timer hands the InputBox to reponse once,
+    ''' and closes it at the next tick if it is still open.
+    ''' </summary>
+    Private Shared Sub Nouveau(principale As frmLaboBeton, reponse As Action(Of InputBox))
+        Dim t As New Timer With {.Interval = 100}
+        Dim vue As InputBox = Nothing
+        AddHandler t.Tick, Sub()
+                               Dim boite = Application.OpenForms.OfType(Of InputBox)().FirstOrDefault()
+                               If boite Is Nothing Then Exit Sub
+                               If boite Is vue Then boite.Close() : Exit Sub
+                               vue = boite
+                               reponse(boite)
+                           End Sub
+        t.Start()
+        Try
+            Appel(principale, "NouveauProjet_Click")
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Nouveau_LeNomValideDevientLeProjet_AnnulerNeChangeRien()
+        Initialisation()
+        Using principale As New frmLaboBeton
+            Dim titre = principale.Text
+            Dim avant = Beton
+            Nouveau(principale, Sub(boite) boite.BtnAnnuler.PerformClick())
+            Assert.Equal("", Aff.FileName)
+            Assert.Equal(titre, principale.Text)
+            Assert.Same(avant, Beton)
+            Nouveau(principale, Sub(boite)
+                                    boite.Txt.Text = " _Essai 2;"
+                                    boite.BtnOK.PerformClick()
+                                End Sub)
+            Assert.Equal("Essai 2", Aff.FileName)
+            Assert.Equal("Laboratoire béton  :  [ Essai 2 ]", principale.Text)
+            Assert.NotSame(avant, Beton)
+        End Using
     End Sub
 
 End Class
