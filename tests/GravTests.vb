@@ -76,6 +76,7 @@ Public Class GravTests
         Assert.Equal(Avant.Disponibilite_Tamis, g.Disponibilite_Tamis)
         Assert.Equal(Avant.RefusCumule_Pourcent, g.RefusCumule_Pourcent)
         Assert.Equal(12.5, g.RefusCumule_Pourcent(12.5))
+        File.Delete(Fichier)
         f.Dispose()
     End Sub
 
