@@ -56,18 +56,29 @@ Public Class FormulationTests
         Assert.Contains("  - Gravillon n\u176?1 : " & Gravillon(0).Masse & " kg.", rtf)
     End Sub
 
+    ''' <summary>
+    ''' Par les menus : la note est écrite dans Note_de_calcul et montrée dans l'éditeur interne, puis
+    ''' la composition granulaire ouvre ses courbes.
+    ''' </summary>
     <Fact>
-    Public Sub CompositionGranulaire_OuvreLesCourbesDuMelange()
-        Projet(1)
-        Dim ok As Boolean
-        Note(ok)
-        Messages(Sub() Calcul.Squelette_Granulaire(ok))
-        Assert.True(ok)
-        Assert.InRange(Sable(0).S_Vs, 1, 99)
-        Using f As New frmCompGranul
-            Messages(Sub() f.Show())
-            Assert.True(f.Visible)
-        End Using
+    Public Sub Menus_NoteDansLEditeurPuisCompositionGranulaire()
+        DansDossierNeuf(
+            Sub(dossier)
+                Using f As New frmLaboBeton
+                    Messages(Sub() f.Show())
+                    Projet(1)
+                    f.MnuFormulation.Enabled = True
+                    Messages(Sub() f.MnuFormulBeton.PerformClick())
+                    Dim note = Directory.GetFiles(Path.Combine(dossier, "Note_de_calcul"), "Formulation_beton_*.rtf").Single()
+                    Dim editeur = Application.OpenForms.OfType(Of Editeur.frmEdit)().Single()
+                    Assert.Contains("Rappel des hypoth", editeur.Controls.OfType(Of RichTextBox)().Single().Text)
+                    editeur.Dispose()
+                    Assert.True(f.MnuCompGranul.Enabled)
+                    Assert.InRange(Sable(0).S_Vs, 1, 99)
+                    Assert.Empty(Messages(Sub() f.MnuCompGranul.PerformClick()))
+                    Assert.IsType(Of frmCompGranul)(f.MdiChildren.Single())
+                End Using
+            End Sub)
     End Sub
 
     <Fact>

@@ -35,4 +35,21 @@ Friend Module Outils
         Return titres
     End Function
 
+    ''' <summary>
+    ''' Lance l'action dans un dossier de travail neuf, qui tient Aide.zip comme le dossier du programme.
+    ''' </summary>
+    Friend Sub DansDossierNeuf(action As Action(Of String))
+        Dim courant = Directory.GetCurrentDirectory()
+        Dim dossier = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(dossier)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Aide.zip"), Path.Combine(dossier, "Aide.zip"))
+        Try
+            Directory.SetCurrentDirectory(dossier)
+            action(dossier)
+        Finally
+            Directory.SetCurrentDirectory(courant)
+            Directory.Delete(dossier, True)
+        End Try
+    End Sub
+
 End Module

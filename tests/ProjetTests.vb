@@ -1,22 +1,5 @@
 Public Class ProjetTests
 
-    ''' <summary>
-    ''' Lance l'action dans un dossier de travail neuf, qui tient Aide.zip comme le dossier du programme.
-    ''' </summary>
-    Private Sub DansDossierNeuf(action As Action(Of String))
-        Dim courant = Directory.GetCurrentDirectory()
-        Dim dossier = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(dossier)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Aide.zip"), Path.Combine(dossier, "Aide.zip"))
-        Try
-            Directory.SetCurrentDirectory(dossier)
-            action(dossier)
-        Finally
-            Directory.SetCurrentDirectory(courant)
-            Directory.Delete(dossier, True)
-        End Try
-    End Sub
-
     <Fact>
     Public Sub Demarrage_CreeLesDossiersEtEcritUneConfigurationRelisible()
         DansDossierNeuf(
@@ -32,6 +15,23 @@ Public Class ProjetTests
                 Dim ok = True
                 Lecture_fichier_Ini(Path.Combine(dossier, "cfg_LaboBeton.ini"), ok)
                 Assert.True(ok)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ChaqueMenu_OuvreSonFormulaireDansLaFenetrePrincipale()
+        DansDossierNeuf(
+            Sub(dossier)
+                Using f As New frmLaboBeton
+                    Messages(Sub() f.Show())
+                    For Each menu In {f.MnuExigence, f.MnuSable, f.MnuGravillon, f.MnuCiment, f.MnuAdjuvant, f.MnuEnvironnement, f.MnuConfiguration, f.MnuApropos}
+                        Dim avant = f.MdiChildren.Length
+                        Assert.Empty(Messages(Sub() menu.PerformClick()))
+                        Assert.Equal(avant + 1, f.MdiChildren.Length)
+                    Next
+                    Assert.Equal({"frmExigence", "frmSable", "frmGrav", "frmCiment_Fines", "frmAdjuvant", "frmEnrobage", "frmConfig", "frmSplash"},
+                                 f.MdiChildren.Select(Function(c) c.GetType().Name))
+                End Using
             End Sub)
     End Sub
 
