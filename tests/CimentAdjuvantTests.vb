@@ -18,24 +18,10 @@ Public Class CimentAdjuvantTests
     End Sub
 
     ''' <summary>
-    ''' Clique OK ; une boîte de message ouverte pendant ce temps est fermée par un Timer. Rend True
-    ''' si une boîte de message est apparue.
+    ''' Clique OK ; rend True si une boîte de message est apparue.
     ''' </summary>
     Private Function CliqueOK(Btn As Button) As Boolean
-        Dim Vue As Boolean = False
-        Dim T As New Timer With {.Interval = 300}
-        AddHandler T.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.GetType().Name.Contains("MessageBox") Then
-                                       Vue = True
-                                       f.Close()
-                                   End If
-                               Next
-                           End Sub
-        T.Start()
-        Btn.PerformClick()
-        T.Dispose()
-        Return Vue
+        Return Messages(Sub() Btn.PerformClick()).Count > 0
     End Function
 
     ''' <summary>
