@@ -417,7 +417,7 @@ Partial Class frmGrav
         Me.ChkbMod32_2.Name = "ChkbMod32_2"
         Me.ChkbMod32_2.Size = New System.Drawing.Size(112, 17)
         Me.ChkbMod32_2.TabIndex = 47
-        Me.ChkbMod32_2.Text = "1.125 - Module 32"
+        Me.ChkbMod32_2.Text = "1.25 - Module 32"
         Me.ChkbMod32_2.UseVisualStyleBackColor = True
         '
         'ChkbMod31_2
@@ -548,7 +548,7 @@ Partial Class frmGrav
         Me.ChkbMod32.Name = "ChkbMod32"
         Me.ChkbMod32.Size = New System.Drawing.Size(112, 17)
         Me.ChkbMod32.TabIndex = 22
-        Me.ChkbMod32.Text = "1.125 - Module 32"
+        Me.ChkbMod32.Text = "1.25 - Module 32"
         Me.ChkbMod32.UseVisualStyleBackColor = True
         '
         'ChkbMod31
