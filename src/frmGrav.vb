@@ -66,11 +66,6 @@ Partial Public Class frmGrav
     ' Range les cases cochées dans Disponibilite_Tamis du gravillon i et dans sa copie sérialisée Disponibilite_Tamis_Bool
     Private Sub Lecture_Tamis(i As Integer, ByRef Verif As Boolean)
         Dim Tamis() As Double = Gravillon(i).Disponibilite_Tamis.Keys.ToArray
-        If Not Enumerable.Range(0, Tamis.Length).Any(Function(k) ChkbTamis(i, k).Checked) Then
-            MessageBox.Show("Aucun tamis n'est coché pour le gravillon n°" & (i + 1).ToString, "Module Lecture_Tamis", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Verif = False
-            Exit Sub
-        End If
         Gravillon(i).Disponibilite_Tamis_Bool.Clear()
         For k = 0 To Tamis.Length - 1
             Gravillon(i).Disponibilite_Tamis(Tamis(k)) = ChkbTamis(i, k).Checked

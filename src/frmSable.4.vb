@@ -47,11 +47,6 @@ Partial Class frmSable
     ''' </summary>
     Private Sub Lecture_Tamis(ByVal i As Integer, ByRef Verif As Boolean)
         Dim Cases As CheckBox() = Cases_Tamis(i)
-        If Not Cases.Any(Function(c) c.Checked) Then
-            MessageBox.Show("Aucun tamis n'est coché pour le sable n°" & (i + 1).ToString, "Module Lecture_Tamis", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Verif = False
-            Exit Sub
-        End If
         With Sable(i)
             Dim Cles As List(Of Double) = .Disponibilite_Tamis.Keys.ToList()
             .Disponibilite_Tamis_Bool.Clear()
