@@ -35,6 +35,20 @@ Public Class ProjetTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub EnregistrerApresNouveau_RangeLIndexDansData()
+        DansDossierNeuf(
+            Sub(dossier)
+                Using f As New frmLaboBeton
+                    Messages(Sub() f.Show())
+                    Aff.msgData = Path.Combine(dossier, "Data")
+                    Aff.FileName = "Essai 3"                ' le nom que Nouveau a donné
+                    Assert.Equal({f.Text}, Messages(Sub() f.MnuEnregistrer.PerformClick()))
+                End Using
+                Assert.True(File.Exists(Path.Combine(dossier, "Data", "Essai 3.txt")))
+            End Sub)
+    End Sub
+
     ''' <summary>
     ''' Enregistre un projet (exigences, un sable, un gravillon) dans Data comme le premier
     ''' Enregistrer, puis le rouvre comme Ouvrir avec le chemin que rend le dialogue (des "/").
@@ -57,7 +71,7 @@ Public Class ProjetTests
                 ' Comme OuvrirFichierExistant : Lecture_chaine donne le dossier, puis DeSerializeData.
                 Dim chaine As Object() = {index, "", True}
                 Using f As New frmLaboBeton
-                    Appel(f, "Lecture_chaine", chaine)
+                    Messages(Sub() Appel(f, "Lecture_chaine", chaine))
                 End Using
                 Assert.Equal({"/Essai 1.txt", Aff.msgData.Replace("\", "/"), True}, chaine)
                 Dim ok = True
