@@ -514,7 +514,7 @@ Partial Module Calcul
 
             Dim oGraphicsImgCE As Graphics = Graphics.FromImage(imgCE)
             Call Dessin_AbaqueCE_Dreux(oGraphicsImgCE, 2, 530, 430, RapportCE)
-            imgCE.Save(Directory.GetCurrentDirectory().ToString & "\test1.bmp")
+            imgCE.Save(IO.Path.Combine(Directory.GetCurrentDirectory().ToString, "test1.bmp"))
             ' The Graphics object is released before the image is inserted, so the drawing is
             ' complete when it is copied into the report.
             oGraphicsImgCE.Dispose()
@@ -744,7 +744,7 @@ Partial Module Calcul
                         Dim oGraphicsImgS As Graphics = Graphics.FromImage(imgs)
                         Call Affichage_CourbeGranulo(oGraphicsImgS, 2, 1, k - 1, True)
 
-                        imgs.Save(Directory.GetCurrentDirectory().ToString & "\test1.bmp")
+                        imgs.Save(IO.Path.Combine(Directory.GetCurrentDirectory().ToString, "test1.bmp"))
                         oGraphicsImgS.Dispose()
                         rtf.InsertImage(imgs)
                         rtf.NewLine()
@@ -857,7 +857,7 @@ Partial Module Calcul
                         Dim oGraphicsImgB As Graphics = Graphics.FromImage(imgb)
                         Call Affichage_CourbeGranulo(oGraphicsImgB, 2, 1, 2, True)
 
-                        imgb.Save(Directory.GetCurrentDirectory().ToString & "\test1.bmp")
+                        imgb.Save(IO.Path.Combine(Directory.GetCurrentDirectory().ToString, "test1.bmp"))
                         oGraphicsImgB.Dispose()
                         rtf.InsertImage(imgb)
                         rtf.NewLine()
@@ -934,7 +934,7 @@ Partial Module Calcul
                         Dim oGraphicsImgG As Graphics = Graphics.FromImage(imgg)
                         Call Affichage_CourbeGranulo(oGraphicsImgG, 2, 2, k - 1, True)
 
-                        imgg.Save(Directory.GetCurrentDirectory().ToString & "\test1.bmp")
+                        imgg.Save(IO.Path.Combine(Directory.GetCurrentDirectory().ToString, "test1.bmp"))
                         oGraphicsImgG.Dispose()
                         rtf.InsertImage(imgg)
                         rtf.NewLine()
@@ -973,7 +973,7 @@ Partial Module Calcul
             Dim oGraphicsImgt As Graphics = Graphics.FromImage(imgt)
             Call Affichage_CourbeGranulo(oGraphicsImgt, 2, 3, 0, Verif)
 
-            imgt.Save(Directory.GetCurrentDirectory().ToString & "\test1.bmp")
+            imgt.Save(IO.Path.Combine(Directory.GetCurrentDirectory().ToString, "test1.bmp"))
             oGraphicsImgt.Dispose()
             rtf.InsertImage(imgt)
             rtf.NewLine()

@@ -695,7 +695,7 @@ Partial Module Calcul
                             Dim img_cg As System.Drawing.Image = My.Resources.Test700x400
                             Dim g As Graphics = Graphics.FromImage(img_cg)
                             Affichage_CourbeGranulo(g, 2, 1, I - 1, True)
-                            img_cg.Save(IO.Directory.GetCurrentDirectory.ToString & "\test1.bmp")
+                            img_cg.Save(IO.Path.Combine(IO.Directory.GetCurrentDirectory.ToString, "test1.bmp"))
                             g.Dispose()
 
                             rtf.InsertImage(img_cg)
@@ -810,7 +810,7 @@ Partial Module Calcul
                         ' just added when exactly two sands were listed. The Add above must come
                         ' before this draw.
                         Affichage_CourbeGranulo(g, 2, 1, 2, True)
-                        img_cg.Save(IO.Directory.GetCurrentDirectory.ToString & "\test1.bmp")
+                        img_cg.Save(IO.Path.Combine(IO.Directory.GetCurrentDirectory.ToString, "test1.bmp"))
                         g.Dispose()
 
                         rtf.InsertImage(img_cg)
@@ -899,7 +899,7 @@ Partial Module Calcul
                         Dim img_cg As System.Drawing.Image = My.Resources.Test700x400
                         Dim g As Graphics = Graphics.FromImage(img_cg)
                         Affichage_CourbeGranulo(g, 2, 2, I - 1, True)
-                        img_cg.Save(IO.Directory.GetCurrentDirectory.ToString & "\test1.bmp")
+                        img_cg.Save(IO.Path.Combine(IO.Directory.GetCurrentDirectory.ToString, "test1.bmp"))
                         g.Dispose()
 
                         rtf.InsertImage(img_cg)
@@ -951,7 +951,7 @@ Partial Module Calcul
 
 
             Affichage_CourbeGranulo(g, 2, 3, 0, Verif)
-            img_cg.Save(IO.Directory.GetCurrentDirectory.ToString & "\test1.bmp")
+            img_cg.Save(IO.Path.Combine(IO.Directory.GetCurrentDirectory.ToString, "test1.bmp"))
             g.Dispose()
 
 

@@ -26,11 +26,11 @@ Public Class FormulationTests
     ''' <summary>
     ''' Comme MnuFormulBeton_Click : Calcul.Formulation dans un RtfAnsiTextWriter, puis Generate.
     ''' </summary>
-    Private Function Note(ByRef Verif As Boolean) As String
+    Private Function Note(ByRef Verif As Boolean, Optional ByRef Titres As List(Of String) = Nothing) As String
         Dim sw As New StringWriter
         Dim rtf As New To_Rtf.RtfAnsiTextWriter(sw, New Font(FontFamily.GenericSerif, 12, FontStyle.Regular))
         Dim ok = True
-        Messages(Sub() Calcul.Formulation(rtf, ok))
+        Titres = Messages(Sub() Calcul.Formulation(rtf, ok))
         Verif = ok
         rtf.Generate()
         Return sw.ToString()
@@ -41,9 +41,10 @@ Public Class FormulationTests
     <InlineData(2, "  - Ciment CEM I : ")>
     Public Sub Note_TientSesSectionsEtLesQuantitesCalculees(methode As Integer, ligneCiment As String)
         Projet(methode)
-        Dim ok As Boolean
-        Dim rtf = Note(ok)
+        Dim ok As Boolean, titres As List(Of String) = Nothing
+        Dim rtf = Note(ok, titres)
         Assert.True(ok)
+        Assert.Empty(titres)                            ' ni image manquante, ni autre message
         Assert.StartsWith("{\rtf1", rtf)
         Assert.Contains("1 - Rappel des hypoth\u232?ses", rtf)
         Assert.Contains("\pict\pngblip", rtf)
