@@ -69,10 +69,12 @@ Public Class FormulationTests
                     Messages(Sub() f.Show())
                     Projet(1)
                     f.MnuFormulation.Enabled = True
-                    Messages(Sub() f.MnuFormulBeton.PerformClick())
+                    Assert.Equal({"Labo Béton"}, Messages(Sub() f.MnuFormulBeton.PerformClick()))     ' Calcul terminé !
                     Dim note = Directory.GetFiles(Path.Combine(dossier, "Note_de_calcul"), "Formulation_beton_*.rtf").Single()
                     Dim editeur = Application.OpenForms.OfType(Of Editeur.frmEdit)().Single()
-                    Assert.Contains("Rappel des hypoth", editeur.Controls.OfType(Of RichTextBox)().Single().Text)
+                    Dim texte = editeur.Controls.OfType(Of RichTextBox)().Single().Text
+                    Assert.Contains("Rappel des hypoth", texte)
+                    Assert.Contains("5 - Avertissements", texte)                               ' la note entière, images comprises
                     editeur.Dispose()
                     Assert.True(f.MnuCompGranul.Enabled)
                     Assert.InRange(Sable(0).S_Vs, 1, 99)

@@ -6,7 +6,9 @@ Public Class frmEdit
         Me.Text = "Note de calcul - " & IO.Path.GetFileName(Chemin)
         Me.Show()
         ' Loaded once shown: under Mono, showing the window sets its font over the whole text.
-        RtbNote.LoadFile(Chemin, RichTextBoxStreamType.RichText)
+        ' Mono's RichTextBox fails on a picture that opens a paragraph: a space and an empty group
+        ' before each picture let it read the whole report.
+        RtbNote.Rtf = IO.File.ReadAllText(Chemin).Replace("{\pict", " {\b0}{\pict")
     End Sub
 
 End Class
