@@ -103,7 +103,7 @@ Partial Module Calcul
         End With
     End Sub
 
-    Private Sub Lecture_Sable(ByRef Verif As Boolean)
+    Friend Sub Lecture_Sable(ByRef Verif As Boolean)
         Dim i As Integer = 0
         Try
             With Sable.Item(0)
@@ -216,7 +216,7 @@ Partial Module Calcul
     ''' <summary>
     ''' Same rebuild as for sand, but with 20 sieves per gravel.
     ''' </summary>
-    Private Sub Lecture_Gravillon(ByRef Verif As Boolean)
+    Friend Sub Lecture_Gravillon(ByRef Verif As Boolean)
         Dim i As Integer = 0
         Try
             With Gravillon.Item(0)

@@ -630,6 +630,9 @@ Module General
             DeSerializeSysKeys(Aff.msgData & "\" & Fichier_sable & ".xml", Sable, 4)
             DeSerializeSysKeys(Aff.msgData & "\" & Fichier_gravillon & ".xml", Gravillon, 5)
         End If
+        ' The sieve tables that Sables and Gravillons show are rebuilt from the lists just read.
+        Lecture_Sable(Verif)
+        Lecture_Gravillon(Verif)
 
 
     End Sub

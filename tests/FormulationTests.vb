@@ -84,6 +84,42 @@ Public Class FormulationTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Un projet enregistré puis rouvert : Sables et Gravillons montrent ses tamis, et OK les garde.
+    ''' </summary>
+    <Fact>
+    Public Sub ProjetRouvert_SablesEtGravillonsOK_MemeModuleDeFinesse()
+        DansDossierNeuf(
+            Sub(dossier)
+                Projet(1)
+                Aff.msgData = Path.Combine(dossier, "Data")
+                Directory.CreateDirectory(Aff.msgData)
+                Dim index = Aff.msgData & "\" & "Essai béton" & ".txt"
+                Aff.FileName = index
+                Dim ok As Boolean
+                Note(ok)
+                Dim mf = Sable(0).mf, masse = Gravillon(0).Masse
+                SerializeData()
+
+                General.Initialisation()
+                Dim titres = Messages(Sub()
+                                          DeSerializeData(index, Path.GetDirectoryName(index), ok)
+                                          Using frm As New frmSable
+                                              frm.Show() : frm.BtnOK.PerformClick()
+                                          End Using
+                                          Using frm As New frmGrav
+                                              frm.Show() : frm.BtnOK.PerformClick()
+                                          End Using
+                                      End Sub)
+                Assert.Empty(titres)
+                Note(ok, titres)
+                Assert.True(ok)
+                Assert.Empty(titres)
+                Assert.Equal(mf, Sable(0).mf)
+                Assert.Equal(masse, Gravillon(0).Masse)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub DeuxSables_ModuleDeFinesseCibleHorsDAtteinte_CalculArrete()
         Projet(1)
