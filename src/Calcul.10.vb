@@ -43,7 +43,7 @@ Partial Module Calcul
 			rtf.NewLine()
 			General.Aff.msg_Avertiss.Add("fck - " & "Résistance caractéristique trop faible, béton non conforme à l'EN206-1 " & msg_titre)
 		Else
-			rtf.WriteString("  fck > " & Beton.EN206_Cl.ToString("#0") & " MPa" & " - ")
+			rtf.WriteString("  fck >= " & Beton.EN206_Cl.ToString("#0") & " MPa" & " - ")
 			rtf.Bold = True
 			rtf.WriteString("Satisfaisant")
 			rtf.Bold = False
