@@ -146,10 +146,12 @@ Partial Module Calcul
                 Y0 = 380
                 Ecart_Px = 19
                 Ecart_Py = 26
+                P1.Dispose()
                 P1 = New Pen(Color.Black, 1)
             Case 3 'Le presse papiers
                 X0 = 15
                 Y0 = 5
+                P1.Dispose()
                 P1 = New Pen(Color.Black, 0.1)
         End Select
 
@@ -159,6 +161,7 @@ Partial Module Calcul
         g.DrawLine(P1, X0, Y0, X0, Y0 - (19 * Ecart_Px))
 
         'Quadrillage
+        P1.Dispose()
         P1 = New Pen(Color.LightSkyBlue, 1)
         P1.EndCap = Drawing2D.LineCap.NoAnchor
 
@@ -206,6 +209,7 @@ Partial Module Calcul
 
         'Dessin des abaques plé
         With Beton
+            P1.Dispose()
             P1 = New Pen(Color.Red, 1)
 
             'Dessin de la courbe 200 pléatifiant
@@ -288,6 +292,7 @@ Partial Module Calcul
             g.DrawString(Texte, f, Brushes.Red, X0 + Ecart + Ecart_Py + Px_Cm, (Y0 - Py) - (2 * UnitTexte.Height))
 
             ' Valeur du rapport EC
+            P1.Dispose()
             P1 = New Pen(Color.Brown, 1)
             P1.DashStyle = Drawing2D.DashStyle.Dash
             P1.EndCap = Drawing2D.LineCap.RoundAnchor
@@ -301,6 +306,8 @@ Partial Module Calcul
             'Valeur du C/E calculé
             g.DrawLine(P1, X0, Y0 - Px, X0 + Px_Cm, Y0 - Px)
         End With
+        P1.Dispose()
+        f.Dispose()
     End Sub
 
 #End Region
@@ -336,6 +343,7 @@ Partial Module Calcul
         Dim br As SolidBrush = New SolidBrush(Color.Black)
 
         '*************************Affichage des Axes*************************
+        P1.Dispose()
         P1 = New Pen(Color.Black, 2)
         Dim Af As StringFormat
 
@@ -347,11 +355,13 @@ Partial Module Calcul
                 Ecart_Py = 30
 
                 'Axes
+                P1.Dispose()
                 P1 = New Pen(Color.Black, 2)
                 g.DrawLine(P1, 40, 650, 1000, Py_Max)
                 g.DrawLine(P1, 50, 50, 50, 650)
 
                 'Abscisse Pointillé
+                P1.Dispose()
                 P1 = New Pen(Color.Blue, 1)
                 ' Ecart starts one step below zero so the first column falls on the axis at x 50.
                 ' There are 32 columns, 30 px apart, one per entry of Serie.
@@ -371,6 +381,7 @@ Partial Module Calcul
                 Next
 
                 'Police
+                f.Dispose()
                 f = New Font("Times New Roman", 9, FontStyle.Regular)
 
                 'Valeurs des séries de tamis
@@ -394,6 +405,7 @@ Partial Module Calcul
                 Next
 
                 'Affichage Vertical du Tamisats [%]
+                f.Dispose()
                 f = New Font("Times New Roman", 11, FontStyle.Regular)
                 Texte = "Série des tamis en mm"
                 UnitTexte = g.MeasureString(Texte, f)
@@ -403,6 +415,7 @@ Partial Module Calcul
                 Af = New StringFormat
                 Af.FormatFlags = StringFormatFlags.DirectionVertical
                 g.DrawString(Texte, f, Brushes.Black, 2, 350 - UnitTexte.Width / 2, Af)
+                Af.Dispose()
 
             Case 2 'Dialog
                 Py_Max = 350
@@ -410,11 +423,13 @@ Partial Module Calcul
                 Ecart_Py = 20
 
                 'Axes
+                P1.Dispose()
                 P1 = New Pen(Color.Black, 2)
                 g.DrawLine(P1, 40, 350, 680, Py_Max)
                 g.DrawLine(P1, 50, 40, 50, Py_Max + 10)
 
                 'Abscisse Pointillé
+                P1.Dispose()
                 P1 = New Pen(Color.Blue, 1)
                 ' The first column sits one step right of the axis, at x 70, which matches Ph = 70
                 ' in Affichage_Sable. There are 31 columns, 20 px apart.
@@ -434,6 +449,7 @@ Partial Module Calcul
                 Next
 
                 'Police
+                f.Dispose()
                 f = New Font("Times New Roman", 6, FontStyle.Regular)
 
                 'Valeurs des séries de tamis
@@ -460,12 +476,14 @@ Partial Module Calcul
 
                 'Affichage Vertical du Tamisats [%]
                 Texte = "Série des tamis en mm"
+                f.Dispose()
                 f = New Font("Times New Roman", 8, FontStyle.Regular)
                 g.DrawString(Texte, f, Brushes.Black, 400, 380)
                 Texte = "Tamisats (%)"
                 Af = New StringFormat
                 Af.FormatFlags = StringFormatFlags.DirectionVertical
                 g.DrawString(Texte, f, Brushes.Black, 2, 180, Af)
+                Af.Dispose()
 
             Case 3 'Clipboard
 
@@ -576,6 +594,7 @@ Partial Module Calcul
                 Ph_OB = Px_Max + ((i - 19) * Ecart_Py)
                 Pv_OB = 50
 
+                P1.Dispose()
                 P1 = New Pen(Color.DarkGray, 2)
 
                 ' The reference line runs from O (x DMax on the 0 % row) to A, then from A to B on
@@ -583,6 +602,7 @@ Partial Module Calcul
                 g.DrawLine(P1, DMax, Py, Ph_OA, Pv_OA)
                 g.DrawLine(P1, Ph_OA, Pv_OA, Ph_OB, Pv_OB)
 
+                f.Dispose()
                 f = New Font("Times New Roman", 8, FontStyle.Bold)
 
                 Texte = "O"
@@ -597,10 +617,12 @@ Partial Module Calcul
 
                 REM Fin des affichages
 
+                f.Dispose()
                 f = New Font("Times New Roman", 8, FontStyle.Regular)
 
                 g.DrawRectangle(Pens.Violet, X95_Max - 2, Pv_Max_Granulat - 2, 4, 4)
                 g.DrawRectangle(Pens.Violet, Pv_Min(1) - 2, Pv_Min_Granulat - 2, 4, 4)
+                P1.Dispose()
                 P1 = New Pen(Color.DarkGoldenrod, 2)
                 ' This line joins the point where the sand reaches the upper row to the 5 % row at
                 ' Pv_Min(1), which is used here as an x position.
@@ -633,6 +655,9 @@ Partial Module Calcul
                     Next
                 End If
         End Select
+        P1.Dispose()
+        f.Dispose()
+        br.Dispose()
     End Sub
 
     ''' <summary>
@@ -771,6 +796,7 @@ Partial Module Calcul
 
         ' When Verif comes back False, no curve is drawn and X95 keeps the value it came in with.
         If Not Verif Then
+            P1.Dispose()
             Exit Sub
         Else
             REM Calcul de la courbe d'interpolation Rouge
@@ -818,6 +844,7 @@ Partial Module Calcul
             Next
 
             REM Affichage de la courbe
+            P1.Dispose()
             P1 = New Pen(Color.Salmon, 2)
 
             For i = 0 To v - 2
@@ -902,6 +929,7 @@ Partial Module Calcul
                 End Select
             Next
             REM Libèration de la mémoire)
+            P1.Dispose()
             Erase Vh, Pv_Inter
         End If
 
