@@ -546,12 +546,12 @@ Partial Module Calcul
                             Case 2
                                 DMax = Px_Max
                         End Select
-                        ' 620 and 335 are the 5 % rows (650 - 5*6, 350 - 5*3), and 65 on support 2
-                        ' is the 95 % row. The upper rows must match the rows Affichage_Sable
+                        ' 620 and 335 are the 5 % rows (650 - 5*6, 350 - 5*3), and 80 and 65 the
+                        ' 95 % rows (650 - 95*6, 350 - 95*3). The upper rows must match the rows
                         ' tests when it sets X95.
-                        Pv_Max_Granulat = 90
+                        Pv_Max_Granulat = 80
                         Pv_Min_Granulat = 620
-                        Pv_Max_Gravillon = 90
+                        Pv_Max_Gravillon = 80
                     Case 2 'Dialog
                         Px_Max = 70
                         Select Case Beton.Formulation
@@ -662,7 +662,7 @@ Partial Module Calcul
 
     ''' <summary>
     ''' Draws the measured points of sand Ind and a natural cubic spline through them. X95 returns
-    ''' the x pixel where the drawn curve meets the upper row: y 90 on support 1, y 65 on support 2.
+    ''' the x pixel where the drawn curve meets the upper row: y 80 on support 1, y 65 on support 2.
     ''' </summary>
     Private Sub Affichage_Sable(ByVal g As Graphics, ByVal Support As Integer, ByVal Ind As Integer, Optional ByRef X95 As Single = 0)
         'fxxx = Fonction cubique d'interpolation
@@ -859,37 +859,37 @@ Partial Module Calcul
                 ' to (206.67, 50), row 65 is met at 200 + 6.67/30*15 = 203.33.
                 Select Case Support
                     Case 1
-                        If PyS(i) = 90 Then
+                        If PyS(i) = 80 Then
                             X95 = PxS(i)
                             k = 2
                         End If
 
-                        If PyS(i) > 90 And Pv_Inter(1, i) < 90 Then
-                            X95 = PxS(i) + ((Vh(1, i) - PxS(i)) / (PyS(i) - Pv_Inter(1, i))) * (PyS(i) - 90)
+                        If PyS(i) > 80 And Pv_Inter(1, i) < 80 Then
+                            X95 = PxS(i) + ((Vh(1, i) - PxS(i)) / (PyS(i) - Pv_Inter(1, i))) * (PyS(i) - 80)
                             k = 2
                         End If
 
-                        If Pv_Inter(1, i) = 90 Then
+                        If Pv_Inter(1, i) = 80 Then
                             X95 = Vh(1, i)
                             k = 2
                         End If
 
-                        If Pv_Inter(1, i) > 90 And Pv_Inter(2, i) < 90 Then
-                            X95 = Vh(1, i) + ((Vh(2, i) - Vh(1, i)) / (Pv_Inter(1, i) - Pv_Inter(2, i))) * (Pv_Inter(1, i) - 90)
+                        If Pv_Inter(1, i) > 80 And Pv_Inter(2, i) < 80 Then
+                            X95 = Vh(1, i) + ((Vh(2, i) - Vh(1, i)) / (Pv_Inter(1, i) - Pv_Inter(2, i))) * (Pv_Inter(1, i) - 80)
                             k = 2
                         End If
 
-                        If Pv_Inter(2, i) = 90 Then
+                        If Pv_Inter(2, i) = 80 Then
                             X95 = Vh(2, i)
                             k = 2
                         End If
 
-                        If Pv_Inter(2, i) > 90 And PyS(i + 1) < 90 Then
-                            X95 = Vh(2, i) + ((PxS(i + 1) - Vh(2, i)) / (Pv_Inter(2, i) - PyS(i + 1))) * (Pv_Inter(2, i) - 90)
+                        If Pv_Inter(2, i) > 80 And PyS(i + 1) < 80 Then
+                            X95 = Vh(2, i) + ((PxS(i + 1) - Vh(2, i)) / (Pv_Inter(2, i) - PyS(i + 1))) * (Pv_Inter(2, i) - 80)
                             k = 2
                         End If
 
-                        If PyS(i + 1) = 90 Then X95 = PxS(i + 1)
+                        If PyS(i + 1) = 80 Then X95 = PxS(i + 1)
 
                     Case 2
                         If PyS(i) = 65 Then

@@ -126,7 +126,10 @@ Partial Module Calcul
         Gauss_Pivot_Max(j - 2, A, c, B, ier)
         ' If the system cannot be solved, the sieve markers are already drawn but no curve is, and
         ' X05 and X95 keep their incoming values.
-        If ier = False Then Exit Sub
+        If ier = False Then
+            Pinceau.Dispose()
+            Exit Sub
+        End If
 
         ' Each interval is drawn as three straight chords through the points at 1/3 and 2/3 of its
         ' width, where the spline is evaluated.
@@ -159,6 +162,7 @@ Partial Module Calcul
         ' below runs only while k = 1. Setting k = 2 after the first hit keeps the first crossing
         ' in X95.
         k = 1
+        Pinceau.Dispose()
         Pinceau = New Pen(Color.DarkCyan, 2)
         For i = 0 To j - 2
             g.DrawLine(Pinceau, x3(i), Y3(i), nt(1, i), vi(1, i))
@@ -181,13 +185,13 @@ Partial Module Calcul
                     If vi(2, i) > 620 And Y3(i + 1) < 620 Then X05 = nt(2, i) + (x3(i + 1) - nt(2, i)) / (vi(2, i) - Y3(i + 1)) * (vi(2, i) - 620)
                     If Y3(i + 1) = 620 Then X05 = x3(i + 1)
                     If k = 1 Then
-                        If Y3(i) = 90 Then X95 = x3(i) : k = 2
-                        If Y3(i) > 90 And vi(1, i) < 90 Then X95 = x3(i) + (nt(1, i) - x3(i)) / (Y3(i) - vi(1, i)) * (Y3(i) - 90) : k = 2
-                        If vi(1, i) = 90 Then X95 = nt(1, i) : k = 2
-                        If vi(1, i) > 90 And vi(2, i) < 90 Then X95 = nt(1, i) + (nt(2, i) - nt(1, i)) / (vi(1, i) - vi(2, i)) * (vi(1, i) - 90) : k = 2
-                        If vi(2, i) = 90 Then X95 = nt(2, i) : k = 2
-                        If vi(2, i) > 90 And Y3(i + 1) < 90 Then X95 = nt(2, i) + (x3(i + 1) - nt(2, i)) / (vi(2, i) - Y3(i + 1)) * (vi(2, i) - 90) : k = 2
-                        If Y3(i + 1) = 90 Then X95 = x3(i + 1) : k = 2
+                        If Y3(i) = 80 Then X95 = x3(i) : k = 2
+                        If Y3(i) > 80 And vi(1, i) < 80 Then X95 = x3(i) + (nt(1, i) - x3(i)) / (Y3(i) - vi(1, i)) * (Y3(i) - 80) : k = 2
+                        If vi(1, i) = 80 Then X95 = nt(1, i) : k = 2
+                        If vi(1, i) > 80 And vi(2, i) < 80 Then X95 = nt(1, i) + (nt(2, i) - nt(1, i)) / (vi(1, i) - vi(2, i)) * (vi(1, i) - 80) : k = 2
+                        If vi(2, i) = 80 Then X95 = nt(2, i) : k = 2
+                        If vi(2, i) > 80 And Y3(i + 1) < 80 Then X95 = nt(2, i) + (x3(i + 1) - nt(2, i)) / (vi(2, i) - Y3(i + 1)) * (vi(2, i) - 80) : k = 2
+                        If Y3(i + 1) = 80 Then X95 = x3(i + 1) : k = 2
                     End If
                 ' Same search on the small support: 335 = 350 - 5 × 3 and 65 = 350 - 95 × 3.
                 Case 2
@@ -212,6 +216,7 @@ Partial Module Calcul
             End Select
         Next
 
+        Pinceau.Dispose()
         Erase nt, vi, h, A, B, c, x3, Y3
 
     End Sub
