@@ -382,6 +382,7 @@ Partial Module Calcul
                     Verification_EN206_Ciment(Verif, rtf, 1)
                 End If
             Else
+                rtf.WriteEndGroup()
                 Verification_EN206_Ciment(Verif, rtf, 1)
             End If
         End With
@@ -430,7 +431,6 @@ Partial Module Calcul
                         If M > -1 * 10 ^ -4 Then
                             MessageBox.Show("Pb conditionnement matrice", "Verif_En206_Qnondéfinie", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             Verif = False
-                            rtf.WriteEndGroup()
                             Exit Sub
                         End If
 
