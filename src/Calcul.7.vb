@@ -396,7 +396,8 @@ Partial Module Calcul
     Public Sub Squelette_Granulaire(ByRef Verif As Boolean)
         Dim SW As New StringWriter
         ' The writer is built on a StringWriter with a 12-point generic serif default font.
-        Dim rtf As New RtfAnsiTextWriter(SW, New Font(FontFamily.GenericSerif, 12, FontStyle.Regular))
+        Dim Fnt As New Font(FontFamily.GenericSerif, 12, FontStyle.Regular)
+        Dim rtf As New RtfAnsiTextWriter(SW, Fnt)
 
         Select Case General.Beton.Formulation
             Case 1
@@ -405,8 +406,8 @@ Partial Module Calcul
                 DroitebriseeOAB_BaronOllivier(Verif, rtf)
         End Select
 
-        SW = New StringWriter
-        rtf = New RtfAnsiTextWriter(SW, New Font(FontFamily.GenericSerif, 12, FontStyle.Regular))
+        Fnt.Dispose()
+        SW.Dispose()
     End Sub
 
 End Module
