@@ -201,7 +201,7 @@ Public Class frmCompGranul
         Call Calcul.Gauss_Pivot_Max(n - 2, A, Ro, x2, PivotTrouve)
 
         ' Without a pivot, only the square markers stay on screen.
-        If PivotTrouve = False Then Exit Sub
+        If PivotTrouve = False Then Crayon.Dispose() : Exit Sub
 
 
         ReDim Px(2, n - 2) : ReDim Py(2, n - 2)
@@ -221,6 +221,7 @@ Public Class frmCompGranul
                 Py(I1, I) += Ty(I) * (Tx(I + 1) - Pasx) / H(I) + Ty(I + 1) * (Pasx - Tx(I)) / H(I)
             Next
         Next
+        Crayon.Dispose()
         Crayon = New Pen(Color.Fuchsia, 2)
         For I = 0 To n - 2
             g.DrawLine(Crayon, Tx(I), Ty(I), Px(1, I), Py(1, I))
@@ -228,6 +229,7 @@ Public Class frmCompGranul
             g.DrawLine(Crayon, Px(2, I), Py(2, I), Tx(I + 1), Ty(I + 1))
         Next
 
+        Crayon.Dispose()
         Px = Nothing : Py = Nothing
         H = Nothing : A = Nothing : x2 = Nothing : Ro = Nothing
         Tx = Nothing : Ty = Nothing
@@ -285,7 +287,7 @@ Public Class frmCompGranul
         If General.Beton.NbGravillon = 2 AndAlso General.Gravillon.Count = 2 Then
             Dim Obj1 As New clsGravillon
             With General.Gravillon
-                Obj1.Disponibilite_Tamis = .Item(0).Disponibilite_Tamis
+                Obj1.Disponibilite_Tamis = New Dictionary(Of Double, Boolean)(.Item(0).Disponibilite_Tamis)
 
                 Dim gg As Integer = CInt(100 - NudSable.Value)
 
@@ -400,7 +402,7 @@ Public Class frmCompGranul
             ' from 40 to 44 with gravel 1 at 30 gives Floor(30 * 1.1) = 33.
             Dim G As Decimal = NudSable.Value - ValS
             If G < 0 Then
-                NudGravillon1.Value = Math.Floor(NudGravillon1.Value * (1 - (G / ValS)))
+                NudGravillon1.Value = Math.Max(NudGravillon1.Minimum, Math.Floor(NudGravillon1.Value * (1 + (G / ValS))))
             Else
                 NudGravillon1.Value = Math.Floor(NudGravillon1.Value * (1 + (G / ValS)))
             End If
