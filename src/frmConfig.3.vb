@@ -13,14 +13,13 @@ Partial Public Class frmConfig
                 Case 1
                     'ABRAMS
                     'Lecture ouvrabilité
-                    If .Slump > 22 Then
+                    If CbConsistance.SelectedIndex < 0 Or CbConsistance.SelectedIndex > 22 Then
                         msg &= "Ouvrabilité : impossible de lire la classe d'affaissement."
                         Verif = False
                     Else
                         ' The stored value is the list position plus one, not the slump in
                         ' centimetres. Choosing "2,5" (index 3) stores 4. The limit above is
-                        ' tested on the value already held in Beton, before this new index is
-                        ' read.
+                        ' tested on this new index before it is stored.
                         .Slump = (CbConsistance.SelectedIndex + 1)
                     End If
                     'Lecture du coeff de majoration fcm
