@@ -2213,7 +2213,7 @@ Partial Class frmConfig
         Me.BtnReinit.Size = New System.Drawing.Size(120, 25)
         Me.BtnReinit.TabIndex = 1
         Me.BtnReinit.Text = "Réinitialisation"
-        Me.ToolTip1.SetToolTip(Me.BtnReinit, "Cliquez pour réafficher les valeurs en mémoire")
+        Me.ToolTip1.SetToolTip(Me.BtnReinit, "Cliquez pour revenir aux valeurs par défaut")
         Me.BtnReinit.UseVisualStyleBackColor = True
         '
         'BtnSauvegarde

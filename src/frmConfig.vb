@@ -23,6 +23,8 @@ Partial Public Class frmConfig
             ' test de la présence du logiciel Word
             If IsNothing(key) Then
                 RbtnWord.Visible = False
+            Else
+                key.Close()
             End If
 
             If IsWordPadInstalled() Then
@@ -170,10 +172,11 @@ Partial Public Class frmConfig
 
         If defResp = DialogResult.Yes Then
             ' This pauses only when a debugger is attached. Otherwise the confirmation leads
-            ' straight to redisplay.
+            ' straight to reset and redisplay.
             If System.Diagnostics.Debugger.IsAttached Then
                 System.Diagnostics.Debugger.Break()
             End If
+            Initialisation()
             Affichage()
         End If
 
