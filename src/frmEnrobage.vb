@@ -136,12 +136,13 @@ Public Class frmEnrobage
     ''' </summary>
     Private Sub Affichage_Resultat()
         Dim Txt As String = String.Empty
-        Dim Str As IO.StringWriter = New IO.StringWriter()
-        Dim TextWriter As New To_Rtf.RtfAnsiTextWriter(Str, New Font(FontFamily.GenericSerif, 12.0F, FontStyle.Regular))
+        Using Str As IO.StringWriter = New IO.StringWriter(), Fnt As New Font(FontFamily.GenericSerif, 12.0F, FontStyle.Regular)
+            Dim TextWriter As New To_Rtf.RtfAnsiTextWriter(Str, Fnt)
 
-        Call Affichage_Exigences_EN206_1(Txt, TextWriter)
+            Call Affichage_Exigences_EN206_1(Txt, TextWriter)
 
-        TxtAffichage.Text = Txt
+            TxtAffichage.Text = Txt
+        End Using
 
     End Sub
 
@@ -385,9 +386,10 @@ Public Class frmEnrobage
     Private Sub BtnCeribFib_Click(sender As Object, e As EventArgs) Handles BtnCeribFib.Click
         Try
             Dim AcrobatKey As String
-            ' GetValue returns Nothing when the key is missing; if the key exists without a value
-            ' named C, it returns the supplied default and the else branch runs.
-            AcrobatKey = Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\.pdf\OpenWithList", "C", "")
+            ' GetValue returns Nothing when the key is missing, replaced here by an empty string; if
+            ' the key exists without a value named C, it returns the supplied default. Either way the
+            ' else branch runs, since the document is opened through the .pdf association.
+            AcrobatKey = If(CStr(Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\.pdf\OpenWithList", "C", "")), "")
             If AcrobatKey Is Nothing Then
                 MessageBox.Show("Impossible d'accèder au lecteur pdf par défaut!" & Environment.NewLine &
                                     "Affichage document Classes d'exposition CERIB FIB annulé.",

@@ -450,9 +450,9 @@ Public Class frmLaboBeton
             'Marche aussi pour Sumatra ou autre Foxit Reader
             'Ouvrir un doc PDF
             'Attention !!! Pb si sous 64bits
-            Dim Result As String = CStr(Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\.pdf\OpenWithList", "C", ""))
-            ' GetValue returns Nothing only when the key is missing. A missing value returns the
-            ' "" default, which passes this test.
+            Dim Result As String = If(CStr(Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\.pdf\OpenWithList", "C", "")), "")
+            ' GetValue returns Nothing when the key is missing, replaced here by an empty string,
+            ' since the manual is opened through the .pdf association and the key is not used.
             If Result Is Nothing Then
                 MessageBox.Show("Impossible d'accèder au lecteur pdf par défaut!" + Environment.NewLine + "Affichage document Classes d'exposition CERIB FIB annulé.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
