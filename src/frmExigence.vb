@@ -21,7 +21,7 @@ Public Class frmExigence
     End Sub
     Private Sub TxtFactMajorationFc28_Enter(sender As Object, e As EventArgs) Handles TxtFactMajorationFc28.Enter
         TxtFactMajorationFc28.SelectionStart = 0
-        TxtFactMajorationFc28.SelectionLength = TextFc.Text.Length
+        TxtFactMajorationFc28.SelectionLength = TxtFactMajorationFc28.Text.Length
     End Sub
     Private Sub TxtFactMajorationFc28_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtFactMajorationFc28.KeyPress
         Gestion_Keypress(e, TxtFactMajorationFc28, True, False)
@@ -172,7 +172,7 @@ Public Class frmExigence
                 Case Else : NudSable.Value = 1
             End Select
             Select Case .NbGravillon
-                Case 1, 2 : NudGravillon.Value = Gravillon.Count
+                Case 1, 2 : NudGravillon.Value = .NbGravillon
                 Case Else : NudGravillon.Value = 1
             End Select
 
@@ -366,7 +366,10 @@ Public Class frmExigence
                                 ' Answering No leaves Sable untouched and stops reading here,
                                 ' although Beton.NbSable already holds 1. The gravel count, EN206
                                 ' flag and method-specific settings are then not read.
-                                If Resp = Windows.Forms.DialogResult.No Then Exit Sub
+                                If Resp = Windows.Forms.DialogResult.No Then
+                                    Verif = False
+                                    Exit Sub
+                                End If
                                 ' Index 1 is the second sand; the first one, at index 0, is kept.
                                 Sable.RemoveAt(1)
                         End Select
@@ -406,7 +409,10 @@ Public Class frmExigence
                                 ' Answering No leaves Gravillon untouched and stops reading here,
                                 ' although Beton.NbGravillon already holds 1. The EN206 flag and
                                 ' method-specific settings are then not read.
-                                If Resp = Windows.Forms.DialogResult.No Then Exit Sub
+                                If Resp = Windows.Forms.DialogResult.No Then
+                                    Verif = False
+                                    Exit Sub
+                                End If
                                 ' Index 1 is the second gravel; the first one, at index 0, is
                                 ' kept.
                                 Gravillon.RemoveAt(1)
