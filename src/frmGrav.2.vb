@@ -92,7 +92,7 @@ Partial Public Class frmGrav
         ' one. The first failure returns and leaves the window open, with nothing transferred.
         Dim Verif As Boolean = True
 
-        For i = 1 To Beton.NbGravillon                              ' Vérification de toutes les données
+        For i = 1 To Math.Min(Beton.NbGravillon, Gravillon.Count)   ' Vérification de toutes les données
             Lecture_Tamis(i - 1, Verif)                             ' Lecture des tamis
             If Not Verif Then Return                                ' En cas d'erreur on ressort
             Lecture(i - 1, Verif)                                   ' Lecture du gravillon
@@ -106,7 +106,7 @@ Partial Public Class frmGrav
         ' The refus to tamisat transfer runs only once every gravel has passed, so a rejected
         ' entry never reaches the stored gradings.
         Transfert_refus_tamisat(0)
-        If Beton.NbGravillon = 2 Then
+        If Beton.NbGravillon = 2 AndAlso Gravillon.Count > 1 Then
             Transfert_refus_tamisat(1)
         End If
 
@@ -137,7 +137,7 @@ Partial Public Class frmGrav
         End If
         ' Vérification du taux d'humidité
         If Beton.CompPondHumide = True Then                 ' Contrôle de la teneur en eau du gravillon si formulation pondérale humide
-            If grav.Humidite > 0.09 Then
+            If grav.Humidite > 0.1 Then
 
                 Dim r As DialogResult = MessageBox.Show("Gravillon n°" & (i + 1).ToString & " - Teneur en eau = " & (grav.Humidite * 100).ToString("#0.00") & " > 10% = Gravillon saturé en eau. Non conforme aux spécifications du logiciel." & Environment.NewLine & ". Validez-vous cette valeur ?", "Module de vérification des données du gravillon", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
                 ' Answering No rejects the gravel. Answering Yes keeps the value and adds a
