@@ -29,8 +29,7 @@ Public Class frmLaboBeton
                 My.Computer.FileSystem.CreateDirectory(System.IO.Directory.GetCurrentDirectory.ToString & "\Note_de_calcul")
             End If
             ' The archive is extracted only when the Aide folder is missing. If extraction fails,
-            ' the folder created just before it stays in place, so later starts skip this block
-            ' and do not retry.
+            ' the folder created just before it is removed, so a later start tries again.
             If Not My.Computer.FileSystem.DirectoryExists(System.IO.Directory.GetCurrentDirectory.ToString & "\Aide") Then
                 '25.11.2018 Lecture extraction zip fichier aide
                 Try
@@ -40,6 +39,9 @@ Public Class frmLaboBeton
                     ZipFile.ExtractToDirectory(source, dest1)
                 Catch ex As Exception
                     Windows.Forms.MessageBox.Show("Problème de décompression du fichier Aide.zip" + Environment.NewLine + "Exception: " + ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    If System.IO.Directory.Exists(System.IO.Directory.GetCurrentDirectory.ToString & "\Aide") Then
+                        System.IO.Directory.Delete(System.IO.Directory.GetCurrentDirectory.ToString & "\Aide", True)
+                    End If
                 End Try
             End If
             FichierCfgIni = System.IO.Directory.GetCurrentDirectory.ToString & "\cfg_LaboBeton.ini"
@@ -110,15 +112,18 @@ Public Class frmLaboBeton
             Dim msg As String = String.Empty
             msg = "Aucun nom de répertoire de sauvegarde n'a été indiqué. Aucune sauvegarde n'a été effectuée."
             MessageBox.Show("Erreur:" + Environment.NewLine + msg, code_formul, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            xInpBox.Dispose()
             Exit Sub
         ElseIf xInpBox.DialogResult = Windows.Forms.DialogResult.Cancel Then
+            xInpBox.Dispose()
             Exit Sub
         End If
+        xInpBox.Dispose()
         ' Only leading and trailing spaces, commas, semicolons, underscores and colons are
         ' removed. For example, " _Essai 1;" becomes "Essai 1", and inner characters are kept.
         resultat = resultat.Trim(CChar(" "), CChar(","), CChar(";"), CChar("_"), CChar(":"))
-        ' The name is stored without a folder or extension. Saving builds a full path only when
-        ' FileName is empty.
+        ' The name is stored without a folder or extension. Saving builds a full path when
+        ' FileName is empty or has no folder.
         Aff.FileName = resultat
         Me.Text = "Laboratoire béton  :  [ " & resultat & " ]"
         Call Mise_a_zero_generale()
@@ -204,8 +209,10 @@ Public Class frmLaboBeton
                     Dim msg As String = String.Empty
                     msg = "Aucun nom de répertoire de sauvegarde n'a été indiqué. Aucune sauvegarde n'a été effectuée."
                     MessageBox.Show("Erreur:" + Environment.NewLine + msg, code_formul, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                    xInpBox.Dispose()
                     Exit Sub
                 ElseIf xInpBox.DialogResult = Windows.Forms.DialogResult.Cancel Then
+                    xInpBox.Dispose()
                     Exit Sub
                 End If
                 resultat = resultat.Trim(CChar(" "), CChar(","), CChar(";"), CChar("_"), CChar(":"))
