@@ -120,6 +120,33 @@ Public Class FormulationTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Deux gravillons, le premier sans tamis au-delà de 25 mm : la courbe du mélange ne change pas ses tamis.
+    ''' </summary>
+    <Fact>
+    Public Sub CompositionGranulaire_DeuxGravillons_LeMelangeLaisseLesTamisDuPremier()
+        Projet(1)
+        Beton.NbGravillon = 2 : Beton.S_Vs = 40
+        Gravillon.Add(New clsGravillon)
+        With Gravillon(1)
+            .Choix_mesureGranulo = 4
+            .Disponibilite_Tamis_Bool = Enumerable.Repeat(True, 20).ToList()
+            .Val_Tamisat_Refus = New List(Of Double)(Gravillon(0).Val_Tamisat_Refus)
+        End With
+        Gravillon(0).Disponibilite_Tamis_Bool = Enumerable.Repeat(True, 15).Concat(Enumerable.Repeat(False, 5)).ToList()
+        Gravillon(0).G_Vg = 30 : Gravillon(1).G_Vg = 30
+        Dim ok = True
+        Calcul.Lecture_Gravillon(ok)
+        Calcul.Lecture_Sable(ok)
+        Assert.True(ok)
+        Dim Avant = New Dictionary(Of Double, Boolean)(Gravillon(0).Disponibilite_Tamis)
+        Using f As New frmCompGranul
+            f.Show()
+            Appel(f, "Calcul_Melange", New Double(32) {})
+        End Using
+        Assert.Equal(Avant, Gravillon(0).Disponibilite_Tamis)
+    End Sub
+
     <Fact>
     Public Sub DeuxSables_ModuleDeFinesseCibleHorsDAtteinte_CalculArrete()
         Projet(1)

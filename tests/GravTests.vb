@@ -19,9 +19,12 @@ Public Class GravTests
         Appel(f, "TextRefus_LostFocus")
     End Sub
 
-    <Fact>
-    Public Sub OK_RangeLeGravillonSaisiDansGeneral()
+    <Theory>
+    <InlineData(1)>
+    <InlineData(2)>
+    Public Sub OK_RangeLeGravillonSaisiDansGeneral(NbGravillon As Integer)
         Dim f = Ouverture()
+        Beton.NbGravillon = NbGravillon                         ' 2 : le second gravillon n'est pas encore créé
         Assert.True(f.ChkbMod32.Checked)                        ' 1,25 mm, tamis par défaut, montré dès l'ouverture
         f.ChkbMod32.Checked = False
         f.ChkbMod42.Checked = True                              ' 12,5 mm
