@@ -335,28 +335,28 @@ Module General
     ''' <summary>
     ''' cette procedure permet de lire une chaine de caractère ".....;....,...\t....."
     ''' </summary>
-    ''' <param name="toto"></param>
-    ''' <param name="titi"></param>
+    ''' <param name="Ligne"></param>
+    ''' <param name="Valeurs"></param>
     ''' <param name="Limite"></param>
     ''' <remarks></remarks>
-    Public Sub LectureGen(ByVal toto As String,
-                          ByRef titi() As String,
+    Public Sub LectureGen(ByVal Ligne As String,
+                          ByRef Valeurs() As String,
                           ByRef Verif As Boolean,
                           Optional ByVal Limite As Integer = 10,
                           Optional ByVal NbreDouble As Boolean = False)
 
         ' Everything read through here comes back lower-cased and split on spaces, so a field read
         ' with Limite 1 must be a single word.
-        toto = toto.ToLower()
+        Ligne = Ligne.ToLower()
         ' These characters are stripped only at the ends of the line. Inside it only spaces and
         ' tabs split tokens: "a;b" stays one token, and "2,5" becomes "2.5" when copied.
-        toto = toto.Trim(" "c, ","c, ";"c, "_"c, ":"c)
-        toto = toto.Replace(Convert.ToChar(9), " "c)
-        toto = toto.Trim(" "c)
+        Ligne = Ligne.Trim(" "c, ","c, ";"c, "_"c, ":"c)
+        Ligne = Ligne.Replace(Convert.ToChar(9), " "c)
+        Ligne = Ligne.Trim(" "c)
 
         Dim L, LL As Integer
         Dim TempArray() As String
-        TempArray = toto.Split(" "c)
+        TempArray = Ligne.Split(" "c)
 
         ' With NbreDouble, tokens that do not parse as Double are shifted out and the array is
         ' shortened by their count before the Limite check, so only numeric tokens count.
@@ -379,7 +379,7 @@ Module General
         ' Limite is compared with the raw token count, so empty tokens from repeated spaces count
         ' against it: "a  b" splits into three tokens.
         If TempArray.Length > Limite Then
-            MessageBox.Show("Erreur lors de la lecture du fichier texte sur la ligne n°" & toto.ToString & " : " & Environment.NewLine &
+            MessageBox.Show("Erreur lors de la lecture du fichier texte sur la ligne n°" & Ligne.ToString & " : " & Environment.NewLine &
                             "Le nombre de chaines de caractères excède la limite indiquée (" & "=" &
                              Limite.ToString & ").", "Sous-Module de lecture fichier texte LectureGen()",
                             MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -387,8 +387,8 @@ Module General
             Exit Sub
         End If
 
-        ' Copying starts at titi(1) and titi(0) is never written. Callers therefore size titi one
-        ' above the token count, as titi(10) for the ten XS to XA flags.
+        ' Copying starts at Valeurs(1) and Valeurs(0) is never written. Callers therefore size
+        ' Valeurs one above the token count, as Valeurs(10) for the ten XS to XA flags.
         LL = 0
         For L = 1 To TempArray.Length
 
@@ -397,14 +397,14 @@ Module General
             If TempArray(L - 1) = "" Then
                 LL = LL - 1
             Else
-                ' Tokens beyond the last slot of titi are dropped and Verif stays as it was. titi
-                ' is not cleared first, so slots past the tokens of this line keep what an earlier
-                ' call left there.
-                If LL > titi.Length - 1 Then
+                ' Tokens beyond the last slot of Valeurs are dropped and Verif stays as it was.
+                ' Valeurs is not cleared first, so slots past the tokens of this line keep what an
+                ' earlier call left there.
+                If LL > Valeurs.Length - 1 Then
                     Exit Sub
                 Else
-                    titi(LL) = TempArray(L - 1)
-                    titi(LL) = titi(LL).Replace(",", ".")
+                    Valeurs(LL) = TempArray(L - 1)
+                    Valeurs(LL) = Valeurs(LL).Replace(",", ".")
                 End If
             End If
 

@@ -484,19 +484,18 @@ Public Class frmLaboBeton
         ChildForm.Show()
     End Sub
     '############### Méthodes ##################
-    Private Sub Lecture_chaine(ByRef toto As String, ByRef Racine As String, ByRef Verif As Boolean)
+    Private Sub Lecture_chaine(ByRef Chemin As String, ByRef Racine As String, ByRef Verif As Boolean)
         Try
-            Dim tampon As String = String.Empty
-            toto = toto.Trim(CChar(" "), CChar(","), CChar(";"), CChar("_"), CChar(":"))
+            Chemin = Chemin.Trim(CChar(" "), CChar(","), CChar(";"), CChar("_"), CChar(":"))
             ' The path is split at its last backslash or slash (Mono's dialogs give "/"), so the
             ' folder keeps no trailing separator and the file part keeps its leading one. For
-            ' example, "C:\Projets\Essai.txt" gives Racine "C:\Projets" and toto "\Essai.txt". A
+            ' example, "C:\Projets\Essai.txt" gives Racine "C:\Projets" and Chemin "\Essai.txt". A
             ' path with no separator makes Substring throw, and Verif becomes False.
-            Dim sep As Integer = toto.LastIndexOfAny({"\"c, "/"c})
-            Racine = toto.Substring(0, sep)
-            toto = toto.Substring(sep, toto.Length - sep)
+            Dim sep As Integer = Chemin.LastIndexOfAny({"\"c, "/"c})
+            Racine = Chemin.Substring(0, sep)
+            Chemin = Chemin.Substring(sep, Chemin.Length - sep)
         Catch ex As Exception
-            MessageBox.Show("Erreur lors de la lecture du la chaine " + toto.ToString + Environment.NewLine + ex.Message + ex.StackTrace, "Module Lecture_Chaine", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            MessageBox.Show("Erreur lors de la lecture du la chaine " + Chemin.ToString + Environment.NewLine + ex.Message + ex.StackTrace, "Module Lecture_Chaine", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Verif = False
         End Try
     End Sub
