@@ -1,6 +1,68 @@
 Partial Class frmSable
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents BtnAnnuler As System.Windows.Forms.Button
+    Friend WithEvents BtnOK As System.Windows.Forms.Button
+    Friend WithEvents EP1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents TC1 As System.Windows.Forms.TabControl
+    Friend WithEvents TbpTamis As System.Windows.Forms.TabPage
+    Friend WithEvents TbpSable1 As System.Windows.Forms.TabPage
+    Friend WithEvents ChkbMod19 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents ChkbMod38 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod37 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod36 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod35 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod34 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod33 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod32 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod31 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod30 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod29 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod28 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod27 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod26 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod25 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod24 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod23 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod22 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod21 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod20 As System.Windows.Forms.CheckBox
+    Friend WithEvents CbTamis As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents CbRefus As System.Windows.Forms.ComboBox
+    Friend WithEvents LblRefusUnite As System.Windows.Forms.Label
+    Friend WithEvents TextRefus As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents TextMt As System.Windows.Forms.TextBox
+    Friend WithEvents LblMt As System.Windows.Forms.Label
+    Friend WithEvents TextDm As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Textd As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TextNomSable As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents LvTamis As System.Windows.Forms.ListView
+    Friend WithEvents BtnGranuloSauvegarde As System.Windows.Forms.Button
+    Friend WithEvents BtnCharger As System.Windows.Forms.Button
+    Friend WithEvents ChkbMod41 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod40 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkbMod39 As System.Windows.Forms.CheckBox
+    Friend WithEvents BtnGranulo As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents BtnSauvegardeSable As System.Windows.Forms.Button
+    Friend WithEvents BtnChargerSable1 As System.Windows.Forms.Button
+    Friend WithEvents TbpSable2 As System.Windows.Forms.TabPage
+    Friend WithEvents BtnSauvegardeSable2 As System.Windows.Forms.Button
+    Friend WithEvents BtnChargerSable2 As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents BtnGranulo2 As System.Windows.Forms.Button
+    Friend WithEvents BtnGranuloSauvegarde2 As System.Windows.Forms.Button
+    Friend WithEvents BtnCharger2 As System.Windows.Forms.Button
+    Friend WithEvents LvTamis2 As System.Windows.Forms.ListView
     Friend WithEvents CbTamis2 As System.Windows.Forms.ComboBox
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents CbRefus2 As System.Windows.Forms.ComboBox

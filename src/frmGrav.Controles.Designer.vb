@@ -1,6 +1,71 @@
 Partial Class frmGrav
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents TC1 As TabControl
+    Friend WithEvents TbpTamis As TabPage
+    Friend WithEvents ChkbMod41_2 As CheckBox
+    Friend WithEvents ChkbMod40_2 As CheckBox
+    Friend WithEvents ChkbMod39_2 As CheckBox
+    Friend WithEvents ChkbMod38_2 As CheckBox
+    Friend WithEvents ChkbMod37_2 As CheckBox
+    Friend WithEvents ChkbMod36_2 As CheckBox
+    Friend WithEvents ChkbMod35_2 As CheckBox
+    Friend WithEvents ChkbMod34_2 As CheckBox
+    Friend WithEvents ChkbMod33_2 As CheckBox
+    Friend WithEvents ChkbMod32_2 As CheckBox
+    Friend WithEvents ChkbMod31_2 As CheckBox
+    Friend WithEvents LblTamisSable2 As Label
+    Friend WithEvents ChkbMod41 As CheckBox
+    Friend WithEvents ChkbMod40 As CheckBox
+    Friend WithEvents ChkbMod39 As CheckBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents ChkbMod38 As CheckBox
+    Friend WithEvents ChkbMod37 As CheckBox
+    Friend WithEvents ChkbMod36 As CheckBox
+    Friend WithEvents ChkbMod35 As CheckBox
+    Friend WithEvents ChkbMod34 As CheckBox
+    Friend WithEvents ChkbMod33 As CheckBox
+    Friend WithEvents ChkbMod32 As CheckBox
+    Friend WithEvents ChkbMod31 As CheckBox
+    Friend WithEvents ChkbMod48 As CheckBox
+    Friend WithEvents ChkbMod47 As CheckBox
+    Friend WithEvents ChkbMod42 As CheckBox
+    Friend WithEvents ChkbMod46 As CheckBox
+    Friend WithEvents ChkbMod44 As CheckBox
+    Friend WithEvents ChkbMod43 As CheckBox
+    Friend WithEvents ChkbMod49 As CheckBox
+    Friend WithEvents ChkbMod50 As CheckBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents TbpGravillon1 As TabPage
+    Friend WithEvents BtnSauvegardeGravillon As Button
+    Friend WithEvents BtnChargerGravillon1 As Button
+    Friend WithEvents Label2 As Label
+    Friend WithEvents BtnGranulo As Button
+    Friend WithEvents BtnGranuloSauvegarde As Button
+    Friend WithEvents BtnCharger As Button
+    Friend WithEvents LvTamis As ListView
+    Friend WithEvents CbTamis As ComboBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents CbRefus As ComboBox
+    Friend WithEvents LblRefusUnite As Label
+    Friend WithEvents TextRefus As TextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents TextMt As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents TextDm As TextBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Textd As TextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents TextNom As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents GBoxTypeSable As GroupBox
+    Friend WithEvents RbtnRoule As RadioButton
+    Friend WithEvents RBtnConcasse As RadioButton
+    Friend WithEvents TbpGravillon2 As TabPage
+    Friend WithEvents BtnSauvegardeGravillon2 As Button
+    Friend WithEvents BtnChargerGravillon2 As Button
+    Friend WithEvents Label3 As Label
     Friend WithEvents BtnGranulo2 As System.Windows.Forms.Button
     Friend WithEvents BtnGranuloSauvegarde2 As System.Windows.Forms.Button
     Friend WithEvents BtnCharger2 As System.Windows.Forms.Button

@@ -1,4 +1,0 @@
-Partial Class frmConfig
-    Inherits System.Windows.Forms.Form
-
-End Class
