@@ -111,8 +111,6 @@ Public Class frmExigence
     End Sub
 
     Private Sub Affichage()
-        ' Used as a Case label, so Case VrTrue matches True.
-        Dim VrTrue As Boolean = True
         With Beton
             ' 1 is Dreux-Gorisse and 2 is Baron-Ollivier; Lecture and the CheckedChanged handlers
             ' use the same numbering.
@@ -138,7 +136,7 @@ Public Class frmExigence
                 Case False
                     RbtnFc.Checked = True
                     TextFc.Text = .Fck.ToString("#0")
-                Case VrTrue
+                Case True
                     RbtnEn206.Checked = True
                     ' A Fck that matches no class shown here falls back to the free-entry box with
                     ' that number.
@@ -219,7 +217,7 @@ Public Class frmExigence
                     Select Case .Pompe
                         Case False
                             ChkbPompe_Dreux.Checked = False
-                        Case VrTrue
+                        Case True
                             ChkbPompe_Dreux.Checked = True
                     End Select
                     If .Vibration = 1 Then RbtnVibrationLeger.Checked = True
@@ -273,7 +271,7 @@ Public Class frmExigence
                     Select Case .Pompe
                         Case False
                             ChkbPompe.Checked = False
-                        Case VrTrue
+                        Case True
                             ChkbPompe.Checked = True
                     End Select
                     ' 0 is unreinforced, 1 is up to 80 kg/m3, and 2 is over 80 kg/m3, matching the
@@ -651,13 +649,13 @@ Public Class frmExigence
     End Sub
 
     Private Sub BtnOK_Click(sender As Object, e As EventArgs) Handles BtnOK.Click
-        Dim VrTrue As Boolean = True
+        Dim Verif As Boolean = True
         ' Verif starts True, and Lecture and Verification only ever set it to False. Verification
         ' runs only if Lecture passed, so its Yes/No prompts never appear on top of read errors.
-        Lecture(VrTrue)
-        If Not VrTrue Then Exit Sub
-        Verification(VrTrue)
-        If Not VrTrue Then Exit Sub
+        Lecture(Verif)
+        If Not Verif Then Exit Sub
+        Verification(Verif)
+        If Not Verif Then Exit Sub
         ' Closes the form only after both reading and checking passed.
         Dispose()
         Finalize()
