@@ -242,10 +242,6 @@ Public Class frmLaboBeton
                 Aff.FileName = Aff.msgData + "\" + Aff.FileName + ".txt"
             End If
 
-            Dim verif As Boolean = True
-            If Not verif Then
-                Exit Sub
-            End If
             Call SerializeData()
             MessageBox.Show("Sauvegarde réalisée ", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         Catch ex As Exception
