@@ -401,11 +401,8 @@ Public Class frmCompGranul
             ' Gravel 1 follows sand changes in proportion to the previous value ValS; e.g. going
             ' from 40 to 44 with gravel 1 at 30 gives Floor(30 * 1.1) = 33.
             Dim G As Decimal = NudSable.Value - ValS
-            If G < 0 Then
-                NudGravillon1.Value = Math.Max(NudGravillon1.Minimum, Math.Floor(NudGravillon1.Value * (1 + (G / ValS))))
-            Else
-                NudGravillon1.Value = Math.Floor(NudGravillon1.Value * (1 + (G / ValS)))
-            End If
+            ' Lowering the sand lowers gravel 1, never below NudGravillon1's minimum.
+            NudGravillon1.Value = Math.Max(NudGravillon1.Minimum, Math.Floor(NudGravillon1.Value * (1 + (G / ValS))))
 
             LblGravillon2Txt.Text = (100 - NudSable.Value - NudGravillon1.Value).ToString("#0")
             ValS = NudSable.Value
