@@ -388,27 +388,19 @@ Public Class frmEnrobage
             Dim AcrobatKey As String
             ' GetValue returns Nothing when the key is missing, replaced here by an empty string; if
             ' the key exists without a value named C, it returns the supplied default. Either way the
-            ' else branch runs, since the document is opened through the .pdf association.
+            ' document is opened through the .pdf association.
             AcrobatKey = If(CStr(Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\.pdf\OpenWithList", "C", "")), "")
-            If AcrobatKey Is Nothing Then
-                MessageBox.Show("Impossible d'accèder au lecteur pdf par défaut!" & Environment.NewLine &
-                                    "Affichage document Classes d'exposition CERIB FIB annulé.",
-                                   Text,
-                                   MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Else
-                Dim Rep As String = My.Application.Info.DirectoryPath
-                Dim psi As ProcessStartInfo = New ProcessStartInfo(AcrobatKey)
-                psi.WindowStyle = ProcessWindowStyle.Normal
-                ' The document is expected in the application directory under this exact file
-                ' name.
-                psi.Arguments = Rep & "\" & "Les Classes d'exposition CERIB FIB.pdf"
-                ' Starting the document path directly lets Windows open it with the program
-                ' associated with .pdf files.
-                Process.Start(psi.Arguments)
-            End If
+            Dim Rep As String = My.Application.Info.DirectoryPath
+            Dim psi As ProcessStartInfo = New ProcessStartInfo(AcrobatKey)
+            psi.WindowStyle = ProcessWindowStyle.Normal
+            ' The document is expected in the application directory under this exact file
+            ' name.
+            psi.Arguments = Rep & "\" & "Les Classes d'exposition CERIB FIB.pdf"
+            ' Starting the document path directly lets Windows open it with the program
+            ' associated with .pdf files.
+            Process.Start(psi.Arguments)
         Catch exp As Exception
-            ' Missing files and launch failures end up here rather than in the Nothing check
-            ' above.
+            ' Missing files and launch failures end up here.
             Dim StrError As String = String.Empty
             StrError = "Impossible d'afficher le manuel d'utilisation" & Environment.NewLine &
                         "Exception: " & Environment.NewLine & exp.Message & Environment.NewLine & exp.StackTrace

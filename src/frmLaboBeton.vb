@@ -456,10 +456,6 @@ Public Class frmLaboBeton
             Dim Result As String = If(CStr(Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\.pdf\OpenWithList", "C", "")), "")
             ' GetValue returns Nothing when the key is missing, replaced here by an empty string,
             ' since the manual is opened through the .pdf association and the key is not used.
-            If Result Is Nothing Then
-                MessageBox.Show("Impossible d'accèder au lecteur pdf par défaut!" + Environment.NewLine + "Affichage document Classes d'exposition CERIB FIB annulé.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Exit Sub
-            End If
             Dim currentdir As String = My.Application.Info.DirectoryPath
             Dim starinfo As New System.Diagnostics.ProcessStartInfo(Result)
             starinfo.WindowStyle = ProcessWindowStyle.Normal
