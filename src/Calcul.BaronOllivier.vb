@@ -323,25 +323,25 @@ Partial Module Calcul
                     Case 1
                         Select Case ep
                             Case Is <= 16 : Kg = 0.45
-                            Case Is < 20 : Kg = 0.45 + (20 - ep) * 0.05 / 4
+                            Case Is < 20 : Kg = 0.45 + (ep - 16) * 0.05 / 4
                             Case Is <= 25 : Kg = 0.5
-                            Case Is < 30 : Kg = 0.5 + (30 - ep) * 0.05 / 5
+                            Case Is < 30 : Kg = 0.5 + (ep - 25) * 0.05 / 5
                             Case Else : Kg = 0.55
                         End Select
                     Case 2
                         Select Case ep
                             Case Is <= 16 : Kg = 0.5
-                            Case Is < 20 : Kg = 0.5 + (20 - ep) * 0.05 / 4
+                            Case Is < 20 : Kg = 0.5 + (ep - 16) * 0.05 / 4
                             Case Is <= 25 : Kg = 0.55
-                            Case Is < 30 : Kg = 0.55 + (30 - ep) * 0.05 / 5
+                            Case Is < 30 : Kg = 0.55 + (ep - 25) * 0.05 / 5
                             Case Else : Kg = 0.6
                         End Select
                     Case 3
                         Select Case ep
                             Case Is <= 16 : Kg = 0.55
-                            Case Is < 20 : Kg = 0.55 + (20 - ep) * 0.05 / 4
+                            Case Is < 20 : Kg = 0.55 + (ep - 16) * 0.05 / 4
                             Case Is <= 25 : Kg = 0.6
-                            Case Is < 30 : Kg = 0.6 + (30 - ep) * 0.05 / 5
+                            Case Is < 30 : Kg = 0.6 + (ep - 25) * 0.05 / 5
                             Case Else : Kg = 0.65
                         End Select
                 End Select
@@ -932,8 +932,8 @@ Partial Module Calcul
         rtf.Underline = False
         rtf.NewLine()
         rtf.WriteEndGroup()
-        ' This routine receives Verif. A False value coming back ends the report right after the
-        ' combined curve below.
+        ' This routine receives Verif. A False value coming back ends the calculation right after
+        ' the combined curve below.
         DroitebriseeOAB_BaronOllivier(Verif, rtf)
         rtf.WriteStartGroup()
 
@@ -966,10 +966,9 @@ Partial Module Calcul
         End Try
 
         ' When the grading-line step failed, sections 4 to 7 are not written, and the group is
-        ' closed before leaving.
+        ' closed before leaving with Verif False.
         If Not Verif Then
             rtf.WriteEndGroup()
-            Verif = True
             Return
         End If
 
@@ -1573,7 +1572,7 @@ Partial Module Calcul
                                 rtf.WriteString(msg)
                                 rtf.NewLine()
                                 General.Aff.msg_Avertiss.Add(msg)
-                                Dim Q_diminu = Math.Truncate((Vol_Air - V_parement) / .MV) + 1
+                                Dim Q_diminu = Math.Truncate((Vol_Air - V_parement) * .MV) + 1
                                 ' When the suggested reduction is not smaller than the imposed
                                 ' quantity, a request to revise the assumptions replaces the
                                 ' suggestion.

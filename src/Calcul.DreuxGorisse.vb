@@ -60,10 +60,10 @@ Partial Module Calcul
             '
             '   Si Kdg fixé à 4 dans Affaire 
             If .Dreux_TabKdg = 4 Then
-                ' In this branch the gravels are not read. DmgMax and QualiteGravillon keep their
-                ' default of 0, and DmgMax is still used below by the water correction and by
-                ' Compacite.
+                ' Only the gravel quality is not needed here; DmgMax is still used below by the
+                ' water correction and by Compacite.
                 Kdg = .Kg
+                If Gravillon.Count > 0 Then DmgMax = Gravillon.Max(Function(g) g.Dmg)
             Else
                 'Récupération  du module de dg et dmg
                 Select Case Gravillon.Count
@@ -465,7 +465,7 @@ Partial Module Calcul
                 ElseIf DmgMax = 20 Then
                     .Eau = CInt(Math.Truncate(.Eau * 1.02))
                 ElseIf DmgMax < 25 Then
-                    .Eau = CInt(Math.Truncate(.Eau * Interpol_Eau(2, 0, 10, 25, DmgMax)))
+                    .Eau = CInt(Math.Truncate(.Eau * Interpol_Eau(2, 0, 20, 25, DmgMax)))
                 ElseIf DmgMax = 25 Then
                     .Eau = .Eau
                 ElseIf DmgMax < 31.5 Then
@@ -988,11 +988,9 @@ Partial Module Calcul
         End Try
 
         ' DroitebriseeOAB_DreuxGorisse can set Verif to False to abandon the procedure. The group
-        ' reopened above is then closed and the sub exits. Verif is set back to True on both
-        ' paths, so after this point the caller never sees False from this sub.
+        ' reopened above is then closed and the sub exits with Verif False, so the caller stops.
         If Verif = False Then ' Abandon procédure  voir Function DroitebriseeOAB
             rtf.WriteEndGroup() 'Fin du groupe 1 pour l'affichage de la courbe granulo.
-            Verif = True
             Exit Sub
         Else
             Verif = True

@@ -53,7 +53,7 @@ Partial Module Calcul
         Beton.YB = 100
         rtf.WriteString("- B point final de la droite brisée :")
         rtf.NewLine()
-        rtf.WriteString("  XB = diamètre maximal du granulat = " & dmax.ToString("#0.0") & " mm soit Module Tamis de " & Beton.Module_Tamis(dmax).ToString("#0"))
+        rtf.WriteString("  XB = diamètre maximal du granulat = " & dmax.ToString("#0.0") & " mm soit Module Tamis de " & If(Beton.Module_Tamis.ContainsKey(dmax), Beton.Module_Tamis(dmax), 0).ToString("#0"))
         rtf.NewLine()
         rtf.WriteString("  YB = 100% de passant (ou Tamisats)")
         rtf.NewLine()
@@ -101,9 +101,10 @@ Partial Module Calcul
 
             Beton.XA = 0.0
             ' Val is the truncated midpoint of the two sieve modules. It must equal a value stored
-            ' in Module_Tamis exactly, otherwise XA stays 0 and the check below ends the
-            ' calculation.
-            Dim Val As Integer = CInt(Math.Truncate((Beton.Module_Tamis(dmax) + Beton.Module_Tamis(5.0)) / 2))
+            ' in Module_Tamis exactly, otherwise (as with a dmax that is no sieve, Val 0) XA stays
+            ' 0 and the check below ends the calculation.
+            Dim Val As Integer = 0
+            If Beton.Module_Tamis.ContainsKey(dmax) Then Val = CInt(Math.Truncate((Beton.Module_Tamis(dmax) + Beton.Module_Tamis(5.0)) / 2))
 
             ' Recherche dans le dictionnaire des modules_tamis en fonction de la valeur trouvée précédemment pour récupérer la clé correspondante
             For Each Item In Beton.Module_Tamis
@@ -222,7 +223,7 @@ Partial Module Calcul
                     ' granulats roulés
                     Select Case Beton.C
                         Case Is >= 450
-                            G = 0 : Gexec = -2 : C = 450
+                            G = -2 : Gexec = -2 : C = 450
                         Case Is > 400
                             G = -2 : Gexec = 0 : C = 400
                         Case 400
@@ -405,7 +406,7 @@ Partial Module Calcul
 
         ' Test pour établir le tracé de la droite brisée
         ' Point d'origine
-        Beton.XO = 0.08
+        Beton.XO = 0.063
         Beton.YO = 0.0
         rtf.WriteString("- O point origine de la droite :")
         rtf.NewLine()
@@ -419,7 +420,7 @@ Partial Module Calcul
         Beton.YB = 100
         rtf.WriteString("- B point final de la droite brisée :")
         rtf.NewLine()
-        rtf.WriteString("  XB = diamètre maximal du granulat = " & dmax.ToString("#0.0") & " mm soit Module Tamis de " & Beton.Module_Tamis(dmax).ToString("#0"))
+        rtf.WriteString("  XB = diamètre maximal du granulat = " & dmax.ToString("#0.0") & " mm soit Module Tamis de " & If(Beton.Module_Tamis.ContainsKey(dmax), Beton.Module_Tamis(dmax), 0).ToString("#0"))
         rtf.NewLine()
         rtf.WriteString("  YB = 100% de passant (ou Tamisats)")
         rtf.NewLine()

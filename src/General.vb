@@ -364,6 +364,7 @@ Module General
             Dim Val As Double
             Dim nb As Integer = 0
             For L = 1 To TempArray.Length
+                If L > TempArray.Length - nb Then Exit For
                 TempArray(L - 1) = TempArray(L - 1).Replace(",", ".")
                 If Not Double.TryParse(TempArray(L - 1), Val) Then
                     For LL = L - 1 To TempArray.Length - 2
@@ -608,6 +609,7 @@ Module General
                         "Lecture des données", MessageBoxButtons.OK,
                         MessageBoxIcon.Warning)
             Verif = False
+            Exit Sub
         Finally
             If LoadFile IsNot Nothing Then LoadFile.Close()
         End Try

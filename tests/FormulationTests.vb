@@ -55,6 +55,65 @@ Public Class FormulationTests
         Assert.Contains("  - Eau : " & Beton.Eau & " L.", rtf)
         Assert.Contains("  - Sable n\u176?1 : " & Sable(0).Masse & " kg.", rtf)
         Assert.Contains("  - Gravillon n\u176?1 : " & Gravillon(0).Masse & " kg.", rtf)
+        Assert.Equal(If(methode = 1, 0.08, 0.063), Beton.XO)   ' l'origine O que la note donne
+    End Sub
+
+    <Theory>
+    <InlineData(1, "Calcul des coordonnées de la droite brisée")>
+    <InlineData(2, "Calcul des coordonnées de la droite brisée - Méthode Baron - Ollivier")>
+    Public Sub DmaxHorsTamis_CalculArreteAvecSonMessage(methode As Integer, titre As String)
+        Projet(methode)
+        Gravillon(0).Dmg = 22
+        Dim ok As Boolean, titres As List(Of String) = Nothing
+        Note(ok, titres)
+        Assert.Equal(titre, titres.First())                      ' puis la recherche d'intersection sur la droite inachevée
+        Assert.False(ok)
+    End Sub
+
+    <Fact>
+    Public Sub KdgFixe_LEauEstCorrigeeSelonLeDmaxDuGravillon()
+        Projet(1)
+        Beton.Dreux_TabKdg = 4 : Beton.Dreux_TabE = 1
+        Dim ok As Boolean
+        Dim rtf = Note(ok)
+        Assert.True(ok)
+        Assert.Contains("compris entre 20 et 25mm : pas de correction", rtf)
+    End Sub
+
+    ''' <summary>
+    ''' Granulats roulés, vibration moyenne : au-delà de 450 kg de ciment, Kg reste à -2 et YA ne bouge plus.
+    ''' </summary>
+    <Fact>
+    Public Sub CompositionGranulaire_RouleAuDelaDe450kg_YAConstant()
+        Projet(1)
+        Beton.Vibration = 2 : Sable(0).Forme = 2 : Gravillon(0).Forme = 2
+        Dim ok = True
+        Calcul.Lecture_Sable(ok) : Calcul.Lecture_Gravillon(ok)
+        Beton.C = 450
+        Calcul.Squelette_Granulaire(ok)
+        Dim YA = Beton.YA
+        Beton.C = 480
+        Calcul.Squelette_Granulaire(ok)
+        Assert.True(ok)
+        Assert.Equal(YA, Beton.YA, 6)
+    End Sub
+
+    ''' <summary>
+    ''' Baron-Ollivier, addition imposée en excès : la baisse conseillée est le volume en trop fois la masse volumique.
+    ''' </summary>
+    <Fact>
+    Public Sub AdditionImposee_TropDeFines_BaisseConseilleeEnKg()
+        Projet(2)
+        With Beton.Addition
+            .Addition = 1 : .MV = 2.7 : .Q_Impose = True : .QuantiteImpose = 300 : .ComplementFines = False
+        End With
+        Dim ok As Boolean
+        Note(ok)
+        Dim i = Aff.msg_Avertiss.FindIndex(Function(m) m.StartsWith("Le volume de fines est sup"))
+        Dim volumes = Regex.Match(Aff.msg_Avertiss(i), ": ([\d.,]+) pour une valeur maximale de :([\d.,]+)$").Groups
+        Dim exces = Double.Parse(volumes(1).Value) - Double.Parse(volumes(2).Value)
+        Dim baisse = Double.Parse(Regex.Match(Aff.msg_Avertiss(i + 1), "([\d.,]+) kg/m3").Groups(1).Value)
+        Assert.InRange(baisse, (exces - 1) * 2.7, (exces + 1) * 2.7 + 1)
     End Sub
 
     ''' <summary>

@@ -88,6 +88,11 @@ Public Class ProjetTests
                 lignes(3) = "Fichier_Sable_absent"
                 File.WriteAllLines(index, lignes)
                 Assert.Throws(Of FileNotFoundException)(Sub() DeSerializeData(index, Path.GetDirectoryName(index), ok))
+
+                File.WriteAllLines(index, {lignes(0)})          ' un index réduit à son titre
+                ok = True
+                Assert.Equal({"Lecture des données"}, Messages(Sub() DeSerializeData(index, Path.GetDirectoryName(index), ok)))
+                Assert.False(ok)
             End Sub)
     End Sub
 
